@@ -1,0 +1,51 @@
+Option Explicit On
+Option Strict On
+
+Imports System.Threading
+
+Friend Module mdlCommon
+
+    Private _UnExpectedException As clsUnExpectedException = Nothing
+    Public Property UnExpectedException() As clsUnExpectedException
+        Get
+            Return _UnExpectedException
+        End Get
+        Set(ByVal pobjUnExpectedException As clsUnExpectedException)
+            _UnExpectedException = pobjUnExpectedException
+        End Set
+    End Property
+
+    Public Sub StartApplication(p_objForm As Form)
+        '       ************************************************************************************
+        '       * Create initial form.                                                            *
+        '       *                                                                                 *
+        '       *            ENT-20040218-xxxx:アプリケーションレベルのエラーハンドラを実装します。*
+        '       ************************************************************************************
+        UnExpectedException = Nothing
+        ' These handlers are added on every call and are never removed here.
+        AddHandler Application.ThreadException, AddressOf Application_ThreadException
+        AddHandler Thread.GetDomain().UnhandledException, AddressOf Application_UnhandledException
+        ' This blocks until the dialog closes. Errors on the UI thread during that time go to
+        ' Application_ThreadException, which records them in UnExpectedException.
+        p_objForm.ShowDialog()
+    End Sub
+    Public Sub Application_UnhandledException(ByVal sender As Object, ByVal e As UnhandledExceptionEventArgs)
+        abortFenteTec(CType(e.ExceptionObject, Exception))
+    End Sub
+    Public Sub Application_ThreadException(ByVal sender As Object, ByVal e As ThreadExceptionEventArgs)
+        Dim intCount As Integer
+        Try
+            abortFenteTec(e.Exception)
+        Finally
+            ' Count down because each Dispose removes the form from OpenForms and shifts the later
+            ' indexes.
+            For intCount = System.Windows.Forms.Application.OpenForms.Count - 1 To 0 Step -1
+                System.Windows.Forms.Application.OpenForms.Item(intCount).Dispose()
+            Next
+        End Try
+    End Sub
+    Private Sub abortFenteTec(ByVal p_objException As Exception)
+        ' Keep the original exception as the inner exception so its stack trace is not lost.
+        UnExpectedException = New clsUnExpectedException(p_objException.Message, p_objException)
+    End Sub
+End Module
