@@ -107,16 +107,16 @@ Public Class clsFormControl
         objControls = getAllContorls(p_objForm)
 
         Select Case p_strItemType
-            Case clsTableItem.ItemType.TYPE_CHKBOX
+            Case clsTableItem.ItemType.TYPE_CHECK
                 'チェックボックスの場合
                 alHeadeNames.Add("chk")
             Case clsTableItem.ItemType.TYPE_DROPDOWN
                 'ドロップダウンリストボックスの場合
                 alHeadeNames.Add("ddl")
-            Case clsTableItem.ItemType.TYPE_EXT_BROWS
+            Case clsTableItem.ItemType.TYPE_COMMAND
                 'ブラウザボタンの場合
                 alHeadeNames.Add("cmd")
-            Case clsTableItem.ItemType.TYPE_EXT_SELECT_LIST
+            Case clsTableItem.ItemType.TYPE_COMBO
                 'プルダウンリストボックスの場合
                 alHeadeNames.Add("ddl")
             Case clsTableItem.ItemType.TYPE_LABEL
@@ -126,17 +126,17 @@ Public Class clsFormControl
             Case clsTableItem.ItemType.TYPE_LISTBOX
                 'リストボックスの場合
                 alHeadeNames.Add("lst")
-            Case clsTableItem.ItemType.TYPE_RADIO
+            Case clsTableItem.ItemType.TYPE_OPTION
                 'ラジオボタンの場合
                 alHeadeNames.Add("opt")
-            Case clsTableItem.ItemType.TYPE_EXT_TEXTBOX,
-                clsTableItem.ItemType.TYPE_TEXTBOX
+            Case clsTableItem.ItemType.TYPE_TEXTBOX_MULTI,
+                clsTableItem.ItemType.TYPE_TEXTBOX_SINGLE
                 'テキストボックスの場合
                 alHeadeNames.Add("txt")
-            Case clsTableItem.ItemType.TYPE_GRP
+            Case clsTableItem.ItemType.TYPE_FRAME
                 'グループボックスの場合
                 alHeadeNames.Add("grp")
-            Case clsTableItem.ItemType.TYPE_PAG
+            Case clsTableItem.ItemType.TYPE_PAGE
                 'タブページの場合
                 alHeadeNames.Add("pag")
 
@@ -291,12 +291,12 @@ Public Class clsFormControl
             'タイトルを設定する
             objTitleControl.Text = CStr(p_drItem("DispName"))
             setControlAttribute(objTitleControl, CStr(p_drItem("Attribute")))
-            If clsFormControl.isIncludeInputType(CStr(p_drItem("InputCondition")), clsTableItem.INPUT_TYPEIDs.TYPEID_NOT_NULL) Then
+            If clsFormControl.isIncludeInputType(CStr(p_drItem("InputCondition")), clsTableItem.InputType.TYPE_NECESSARY) Then
                 '必須入力の場合
                 objTitleControl.ForeColor = System.Drawing.Color.Red
             End If
         Next
-        alControl = getFormObjects(p_objFormControl.FindForm, CStr(p_drItem("Name")), clsTableItem.ItemType.TYPE_EXT_BROWS)
+        alControl = getFormObjects(p_objFormControl.FindForm, CStr(p_drItem("Name")), clsTableItem.ItemType.TYPE_COMMAND)
         '関連ボタンを設定する
         For Each objButton As Control In alControl
             setControlAttribute(objButton, CStr(p_drItem("Attribute")))
@@ -1057,8 +1057,8 @@ Public Class clsFormControl
 
         For lngI = LBound(strTypes) To UBound(strTypes)
             Select Case strTypes(lngI)
-                Case clsTableItem.INPUT_TYPEIDs.TYPEID_DROPLIST, clsTableItem.INPUT_TYPEIDs.TYPEID_DROPLIST_NUM_CHECK,
-                    clsTableItem.INPUT_TYPEIDs.TYPEID_ENG_DIG_CHECK, clsTableItem.INPUT_TYPEIDs.TYPEID_LIST, clsTableItem.INPUT_TYPEIDs.TYPEID_NO_SPECIAL
+                Case CStr(clsTableItem.InputType.TYPE_DROPLIST), CStr(clsTableItem.InputType.TYPE_DROPLIST_NUM_CHECK),
+                    CStr(clsTableItem.InputType.TYPE_ALPHANUMERIC), CStr(clsTableItem.InputType.TYPE_LIST), CStr(clsTableItem.InputType.TYPE_NO_SPECIAL)
 
                     '日本語入力が不要な入力条件の場合
 
@@ -1111,17 +1111,17 @@ Public Class clsFormControl
         Dim frmReturnForm As cmpFormBase = Nothing
 
         Select Case p_intShapeType
-            Case clsTableItem.ShapeTypeID.SHAPETYPE_DIAGRAM
+            Case clsTableShape.ShapeType.TYPE_DIAGRAM
                 frmReturnForm = New frmDiagramInfo
-            Case clsTableItem.ShapeTypeID.SHAPETYPE_ACTIVITY
+            Case clsTableShape.ShapeType.TYPE_ACTIVITY
                 frmReturnForm = New frmActivityInfo
-            Case clsTableItem.ShapeTypeID.SHAPETYPE_LABEL,
-                clsTableItem.ShapeTypeID.SHAPETYPE_INCIDENT,
-                clsTableItem.ShapeTypeID.SHAPETYPE_PROCESS
+            Case clsTableShape.ShapeType.TYPE_INCIDENT_STRATEGY,
+                clsTableShape.ShapeType.TYPE_INCIDENT_RISK,
+                clsTableShape.ShapeType.TYPE_INCIDENT_CONTROL
                 frmReturnForm = New frmIncidentInfo
-            Case clsTableItem.ShapeTypeID.SHAPETYPE_LINE
+            Case clsTableShape.ShapeType.TYPE_ACTIVITYMAP
                 frmReturnForm = New frmActivityMap
-            Case clsTableItem.ShapeTypeID.SHAPETYPE_DETAIL_DISP
+            Case clsTableShape.ShapeType.TYPE_DETAILDISP
                 frmReturnForm = New frmDetailDisp
             Case Else
 

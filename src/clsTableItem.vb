@@ -47,6 +47,10 @@ Public Class clsTableItem
         TYPE_DECIMAL = 5
         TYPE_DATE = 6
         TYPE_ALPHANUM_MARK = 7
+        TYPE_DROPLIST = 8
+        TYPE_DROPLIST_NUM_CHECK = 9
+        TYPE_LIST = 10
+        TYPE_NO_SPECIAL = 11
     End Enum
 
     ''' <summary>

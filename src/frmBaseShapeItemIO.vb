@@ -21,7 +21,7 @@ Public Class frmBaseShapeItemIO
             ' Tabs whose names start with "pagExtItem" have no own controls. uctExtendItem
             ' overlaps the tab area, so it is brought to the front and filtered by the DataRow in
             ' the tab's Tag.
-            If Left(Me.tabItem.SelectedTab.Name, Len("pagExtItem")) = "pagExtItem" Then
+            If Strings.Left(Me.tabItem.SelectedTab.Name, Len("pagExtItem")) = "pagExtItem" Then
                 Me.uctExtendItem.BringToFront()
                 Me.uctExtendItem.Visible = True
                 Me.uctExtendItem.filterExtClassificationList(TryCast(Me.tabItem.SelectedTab.Tag, DataRow))
@@ -176,7 +176,7 @@ Public Class frmBaseShapeItemIO
             Me.cmdNext.Visible = False
         Else
             Me.tabItem.SelectedIndex = selectedIndex
-            If Left(Me.tabItem.SelectedTab.Name, Len("pagExtItem")) = "pagExtItem" Then
+            If Strings.Left(Me.tabItem.SelectedTab.Name, Len("pagExtItem")) = "pagExtItem" Then
                 If classI >= 0 Then
                     Me.uctExtendItem.dgvClassification.CurrentCell = Me.uctExtendItem.dgvClassification.Item(0, classI)
                 End If

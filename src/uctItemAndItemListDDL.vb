@@ -1,5 +1,4 @@
 Imports System.Windows.Forms
-Imports DsgNetLib
 
 Public Class uctItemAndItemListDDL
     ''' <summary>
@@ -80,7 +79,7 @@ Public Class uctItemAndItemListDDL
                     ' Decision tree rows get their CustomDataName replaced before binding.
                     For Each tblRow As DataRow In tblTargetItem.Rows
                         '決定木処理
-                        If tblRow("Type") = DsgNetLib.clsTableItem.ItemType.TYPE_EXT_DECISION_TREE Then
+                        If tblRow("Type") = clsTableItem.ItemType.TYPE_EXT_DECISION_TREE Then
                             tblRow("CustomDataName") = ParentBaseForm.FLX_Parameter.getDecTreeResultCoustomDataName(tblRow("CustomDataName"))
                         End If
                     Next

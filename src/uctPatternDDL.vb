@@ -1,7 +1,6 @@
 Imports System.Windows.Forms
 Imports System.Collections
 Imports IGrafx3
-Imports DsgNetLib
 
 Public Class uctPatternDDL
     ''' <summary>
