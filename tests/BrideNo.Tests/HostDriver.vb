@@ -1,0 +1,69 @@
+' The add-in keeps one application (mdlCtrliGrafx.IGrafxApp): its tests run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Test helper: runs a job through the host stand-in (HostRun) and, while its dialog is open,
+''' plays the user's steps on the newest open form.
+''' </summary>
+Public Class HostDriver
+    Public ReadOnly Property Run As HostRun
+
+    Public Sub New(ParamArray args As String())
+        Run = New HostRun(args)
+        Run.FLX_Parameter.Message.Answer = MsgBoxResult.Ok
+    End Sub
+
+    ''' <summary>
+    ''' Raises the event. Each step runs once on the form that is newest when the step's turn
+    ''' comes (a new form must have opened since the last step); a step returns the form it left
+    ''' open, or closes it. Forms still open after the last step are closed.
+    ''' </summary>
+    Public Sub Raise(eventIdentifier As String, ParamArray steps As Action(Of Form)())
+        Dim queue As New Queue(Of Action(Of Form))(steps)
+        Dim lastForm As Form = Nothing
+        Dim timer As New Timer With {.Interval = 100}
+        Dim failure As Exception = Nothing
+        AddHandler timer.Tick,
+            Sub()
+                If Application.OpenForms.Count = 0 Then Exit Sub
+                Dim newest = Application.OpenForms(Application.OpenForms.Count - 1)
+                If Not newest.Visible Then Exit Sub
+                If queue.Count = 0 Then
+                    timer.Stop()
+                    For i = Application.OpenForms.Count - 1 To 0 Step -1
+                        Application.OpenForms(i).Close()
+                    Next
+                    Exit Sub
+                End If
+                If newest Is lastForm Then Exit Sub
+                timer.Stop()
+                lastForm = newest
+                Try
+                    queue.Dequeue()(newest)
+                Catch ex As Exception
+                    failure = ex
+                    queue.Clear()
+                End Try
+                timer.Start()
+            End Sub
+        timer.Start()
+        Try
+            Run.Raise(eventIdentifier)
+        Finally
+            timer.Stop()
+            timer.Dispose()
+        End Try
+        If failure IsNot Nothing Then Throw New Exception("A step failed: " & failure.Message, failure)
+    End Sub
+
+    ''' <summary>The first control of that name on the form, at any depth.</summary>
+    Public Shared Function Find(Of T As Control)(form As Control, name As String) As T
+        Dim found = form.Controls.Find(name, True)
+        If found.Length = 0 Then Throw New ArgumentException("No control " & name)
+        Return CType(found(0), T)
+    End Function
+
+    Public Shared Sub Click(form As Control, buttonName As String)
+        Find(Of Button)(form, buttonName).PerformClick()
+    End Sub
+End Class
