@@ -109,8 +109,9 @@ Public Class frmCustImport
 
             End If
         Finally
-            If info IsNot Nothing Then
-                ' info is a COM object and is released here even when the import fails or throws.
+            If info IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(info) Then
+                ' When the host hands info as a COM object, it is released here even when the
+                ' import fails or throws; a managed object has nothing to release.
                 System.Runtime.InteropServices.Marshal.FinalReleaseComObject(info)
                 info = Nothing
             End If
@@ -164,7 +165,7 @@ Public Class frmCustImport
             End If
             txtSrcFile.Text = clsRegistry.getValue(Me.Name, txtSrcFile.Name, "")
         Finally
-            If info IsNot Nothing Then
+            If info IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(info) Then
                 System.Runtime.InteropServices.Marshal.FinalReleaseComObject(info)
                 info = Nothing
             End If

@@ -69,11 +69,11 @@ Public Class frmEditPatternLine
         Next
         bs.DataSource = dtPattern
 
-        Me.dgvPatternLine.DataSource = bs
-
         Me.dgvcPatternLineCheck.DataPropertyName = "PatternLineCheck"
         Me.dgvcPatternLineShapeNo.DataPropertyName = "SHAPENUMBER"
         Me.dgvcPatternLineShapeName.DataPropertyName = "SHAPENAME"
+
+        Me.dgvPatternLine.DataSource = bs
 
         With Me.dgvPatternLine
             ' A locked diagram makes the whole grid read-only. Otherwise only the checkbox column

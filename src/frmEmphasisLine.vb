@@ -230,6 +230,10 @@ Public Class frmEmphasisLine
             row("PatternLineCheck") = False
             row("PatternLineCheckOrder ") = DBNull.Value
         Next
+        ' The two columns were added after binding: binding again lets the grid's columns find them.
+        Dim bsList As Object = dgvEmphasisLine.DataSource
+        dgvEmphasisLine.DataSource = Nothing
+        dgvEmphasisLine.DataSource = bsList
 
         initCheck()
 

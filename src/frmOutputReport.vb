@@ -372,7 +372,7 @@ Public Class frmOutputReport
             Me.uctShapeDDL.refreshList(False)
         End If
 
-        ' setReportInfo reads the shape and item condition only while fraCondition is enabled.
+        ' setReportInfo reads the shape and item condition only while the shape list is enabled.
         Call clsFormControl.setControlLocked(Me.fraCondition, (Not isConditionEnable), True)
     End Sub
 
@@ -538,7 +538,7 @@ Public Class frmOutputReport
             Next
         End If
         '条件
-        If Me.fraCondition.Enabled Then
+        If Me.uctShapeDDL.ddlShape.Enabled Then
             Dim drCombobox1 As DataRowView = TryCast(Me.uctShapeDDL.ddlShape.SelectedItem, DataRowView)
             Dim drCombobox2 As DataRowView = TryCast(Me.uctItemAndItemListDDL.ddlItem.SelectedItem, DataRowView)
             If Not Me.uctShapeDDL.ddlShape.SelectedItem Is Nothing Then

@@ -37,10 +37,11 @@ Friend Module mdlCommon
         Try
             abortFenteTec(e.Exception)
         Finally
-            ' Count down because each Dispose removes the form from OpenForms and shifts the later
-            ' indexes.
+            ' Count down because a closed form may leave OpenForms and shift the later indexes.
+            ' Closing ends each dialog's modal loop (a disposed modal form never leaves it under
+            ' Mono); whoever showed a dialog disposes it once ShowDialog returns.
             For intCount = System.Windows.Forms.Application.OpenForms.Count - 1 To 0 Step -1
-                System.Windows.Forms.Application.OpenForms.Item(intCount).Dispose()
+                System.Windows.Forms.Application.OpenForms.Item(intCount).Close()
             Next
         End Try
     End Sub

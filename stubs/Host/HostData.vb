@@ -156,8 +156,15 @@ Public Class HostData
     ''' <summary>The rows of a table that pass a filter, as a new table with the same columns.</summary>
     Public Function Rows(tableName As String, Optional filter As String = "", Optional sort As String = "") As DataTable
         Dim dt = Table(tableName).Clone()
+        ' The item tables' IDs and types are numbers in the host's database (the add-in filters
+        ' them with numeric literals, e.g. "Type=101"); empty ones are null.
+        If tableName.StartsWith("Item") Then
+            For Each c As DataColumn In dt.Columns
+                If {"ShapeId", "Id", "ItemId", "Type", "ParentItemShapeId", "ParentItemId", "X_ItemId", "Y_ItemId"}.Contains(c.ColumnName) Then c.DataType = GetType(Integer)
+            Next
+        End If
         For Each r In Table(tableName).Select(filter, sort)
-            dt.ImportRow(r)
+            dt.Rows.Add(dt.Columns.Cast(Of DataColumn).Select(Function(c) If(c.DataType Is GetType(Integer) AndAlso r(c.Ordinal).ToString = "", DBNull.Value, r(c.Ordinal))).ToArray())
         Next
         Return dt
     End Function

@@ -14,7 +14,7 @@ Partial Public Class HostParameter
     Public ReadOnly Property System As HostSettings
     Public ReadOnly Property VariousSettingReport As HostVariousSettings
     Public ReadOnly Property ShapeInfo As HostShapeInfo
-    Public ReadOnly Property Enviroment As HostEnvironment
+    Public Property Enviroment As HostEnvironment
 
     Public ReadOnly Property F_EXTENTION_PROJECT_NAME As String
         Get
@@ -101,9 +101,9 @@ Partial Public Class HostParameter
         Return HostData.ToRecordset(Data.Rows("Shape", "", "DisplayOrder"))
     End Function
 
-    ''' <summary>The item table (tblItem) as a record set.</summary>
+    ''' <summary>The item table (tblItem) rows of the target's shape type, as a record set.</summary>
     Public Function getAllItems() As Object
-        Return HostData.ToRecordset(Data.Rows("Item", "", "ShapeId, DisplayOrder"))
+        Return HostData.ToRecordset(Data.Rows("Item", "ShapeId = '" & getTargetShapeType() & "'", "DisplayOrder"))
     End Function
 End Class
 
@@ -123,6 +123,9 @@ Public Class HostTexts
     End Function
     Public Function getValue2(code As String) As String
         Return Lookup(code, "Value2")
+    End Function
+    Public Function getValue3(code As String) As String
+        Return Lookup(code, "Value3")
     End Function
     Public Function getValue4(code As String) As String
         Return Lookup(code, "Value4")
@@ -200,10 +203,14 @@ Public Class HostEnvironment
     Public Sub New(host As HostParameter)
         _host = host
     End Sub
-    ''' <summary>The active diagram's diagram type (its custom data bp_DiagramTypeID).</summary>
-    Public ReadOnly Property DiagramType As String
+    ''' <summary>The active diagram's diagram type (its custom data bp_DiagramTypeID), until a job sets another.</summary>
+    Private _diagramType As String
+    Public Property DiagramType As String
         Get
-            Return _host.getTargetCustomDataValue(_host.App.ActiveDiagram, "bp_DiagramTypeID")
+            Return If(_diagramType, _host.getTargetCustomDataValue(_host.App.ActiveDiagram, "bp_DiagramTypeID"))
         End Get
+        Set(value As String)
+            _diagramType = value
+        End Set
     End Property
 End Class

@@ -10,7 +10,8 @@ Public Module Program
             Console.WriteLine("usage: BrideNoHost.exe <EventIdentifier> [name=value ...]")
             Return 2
         End If
-        Application.EnableVisualStyles()
+        ' Without an X display (jobs that open no window), Mono's Windows Forms can't start.
+        If Environment.OSVersion.Platform = PlatformID.Win32NT OrElse Environment.GetEnvironmentVariable("DISPLAY") <> "" Then Application.EnableVisualStyles()
         Dim run As New HostRun(args.Skip(1).ToArray())
         run.Raise(args(0))
         For Each line In run.Report()
