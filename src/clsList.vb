@@ -191,7 +191,7 @@ Public Class clsList
         ' read. For example, row 4 with an offset of 1 selects row 5.
         If (p_intOffset <> 0) Then
             With p_dgvList.Rows
-                .Item(.GetFirstRow(DataGridViewElementStates.Selected) + p_intOffset).Selected = True
+                p_dgvList.CurrentCell = .Item(.GetFirstRow(DataGridViewElementStates.Selected) + p_intOffset).Cells(0)
             End With
         End If
 

@@ -33,8 +33,8 @@ Public Class frmBatchLineProcess
             If chkDuplicate() = False Then Exit Sub
 
             patternKey = CStr(FLX_Parameter.editPattern(uctPatternDDL.ddlPattern.Text))
-            ' The color setting is read as a Win32 color, byte order 0x00BBGGRR.
-            Call FLX_Parameter.editPatternColor(patternKey, ColorTranslator.FromWin32(CInt(FLX_Parameter.System.getValue("HCP0002"))))
+            ' The color setting is a Win32 color, byte order 0x00BBGGRR, and is handed on as that value.
+            Call FLX_Parameter.editPatternColor(patternKey, CInt(FLX_Parameter.System.getValue("HCP0002")))
 
             Call clsList.PatternNameList.setDisplayOrder(uctPatternDDL.ddlPattern, FLX_Parameter, patternKey, -1)
 

@@ -142,7 +142,7 @@ Public Class frmShapeLinkList
         If (p_intOffset <> Nothing) Then
             ' Callers check isSelectFirstRow or isSelectLastRow before stepping; an offset past
             ' either end indexes outside Rows. An omitted offset is 0, so no row moves.
-            dgvShapeLinkList.Rows(dgvShapeLinkList.Rows.GetFirstRow(DataGridViewElementStates.Selected) + p_intOffset).Selected = True
+            dgvShapeLinkList.CurrentCell = dgvShapeLinkList.Rows(dgvShapeLinkList.Rows.GetFirstRow(DataGridViewElementStates.Selected) + p_intOffset).Cells(0)
         End If
 
         Dim obj As Object = clsList.getShapeFromList(Me.dgvShapeLinkList, -1)

@@ -169,6 +169,48 @@ Partial Public Class HostParameter
         Return HostData.ToRecordset(dt)
     End Function
 
+    ''' <summary>The shape with that object ID on the diagram with that diagram ID (bp_DiagramID).</summary>
+    Public Function getPCDiagramObjectFromID(diagramId As String, objectId As String) As Object
+        For Each doc As IGrafx3.Document In App.Documents
+            For Each dia As IGrafx3.Diagram In doc.Diagrams
+                If getTargetCustomDataValue(dia, "bp_DiagramID") = diagramId Then Return dia.Find(CInt(objectId))
+            Next
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>A diagram of the add-in: it carries the add-in's shape type.</summary>
+    Public Function isBPMPlusDocument(dia As IGrafx3.Diagram) As Boolean
+        Return getTargetCustomDataValue(dia, "bp_ShapeTypeID") <> ""
+    End Function
+
+    ''' <summary>The risk shapes (shape type 7) of the open documents, by their ObjectName (column Name).</summary>
+    Public Function getRiskShapeInfo() As Object
+        Dim dt As New DataTable
+        dt.Columns.Add("Name", GetType(String))
+        For Each doc As IGrafx3.Document In App.Documents
+            For Each dia As IGrafx3.Diagram In doc.Diagrams
+                For Each o As IGrafx.DiagramObject In dia.DiagramObjects
+                    If ShapeTypeOf(o) = 7 Then dt.Rows.Add(o.ObjectName)
+                Next
+            Next
+        Next
+        Return HostData.ToRecordset(dt)
+    End Function
+
+    ''' <summary>What a risk shape says: its name.</summary>
+    Public Function getRiskInfo(risk As IGrafx.DiagramObject) As String
+        Return getTargetCustomDataValue(risk, "bp_ShapeName")
+    End Function
+
+    ''' <summary>The number and name of the activity a shape is attached to (bp_AttachShapeID).</summary>
+    Public Function getAttachActivityInfo(shape As IGrafx.DiagramObject) As String
+        Dim id = getTargetCustomDataValue(shape, "bp_AttachShapeID")
+        Dim activity = If(id = "", Nothing, shape.Diagram.Find(CInt(id)))
+        If activity Is Nothing Then Return ""
+        Return getTargetCustomDataValue(activity, "bp_ShapeNumber") & " " & getTargetCustomDataValue(activity, "bp_ShapeName")
+    End Function
+
     ' Names in the document's save info (property list DocumentSaveInfo of its first diagram).
     Public ReadOnly Property F_PROP_ITEM_DETAIL_VERSION_NO As String = "DetailVersionNo"
     Public ReadOnly Property F_PROP_ITEM_DIST_CREATEDATE As String = "DistCreateDate"

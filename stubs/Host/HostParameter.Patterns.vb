@@ -173,8 +173,8 @@ Partial Public Class HostParameter
         Dim emphasised = getPropList("EMPHASISSHAPES")
         Handed.RemoveAll(Function(h) h.StartsWith("patterns of "))
         Handed.Add("patterns of " & App.ActiveDiagram.Name & ": " & String.Join("; ", rows.OrderBy(Function(r) r.Item1).Select(Function(r) r.Item2)) &
-                   " | emphasised " & If(getCurrentEmphasisPatternID() = "", "-", getCurrentEmphasisPatternID()) & ": " &
+                   " | emphasised patterns [" & getCurrentEmphasisPatternID() & "] shapes [" &
                    String.Join(",", Enumerable.Range(1, emphasised.Count).Select(Function(k) emphasised(k).Name)) &
-                   " | display " & getPatternDisplay())
+                   "] | display " & getPatternDisplay())
     End Sub
 End Class

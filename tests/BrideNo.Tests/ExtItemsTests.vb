@@ -75,4 +75,124 @@ Public Class ExtItemsTests
         Assert.Equal({"Flow A/Detail1 bp_DetailDispString = Activity 0001-0002"}, d.Run.Changes())
     End Sub
 
+    ''' <summary>Shows Activity1's extended item tab and enters that item of that classification.</summary>
+    Private Shared Sub SelectItem(f As Form, classification As String, item As String)
+        Dim tabs = HostDriver.Find(Of TabControl)(f, "tabItem")
+        tabs.SelectedTab = tabs.TabPages("pagExtItem1")
+        For Each pair In {({"dgvClassification", classification}), ({"dgvItem", item})}
+            Dim grid = HostDriver.Find(Of DataGridView)(f, pair(0))
+            Dim row = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.DataBoundItem("DispName")) = pair(1))
+            grid.CurrentCell = row.Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+        Next
+    End Sub
+
+    ''' <summary>The shown value of each extended item (all classifications), by item name.</summary>
+    Private Shared Function ExtValues(f As Form) As Dictionary(Of String, String)
+        Dim table = CType(CType(HostDriver.Find(Of DataGridView)(f, "dgvItem").DataSource, BindingSource).DataSource, DataTable)
+        Return table.Rows.Cast(Of DataRow).ToDictionary(Function(r) CStr(r("DispName")), Function(r) r("CustomDataValueDisp").ToString)
+    End Function
+
+    ''' <summary>Clicks a button once the current step has returned (for buttons that open a dialog).</summary>
+    Private Shared Sub ClickLater(f As Form, name As String)
+        f.BeginInvoke(Sub() HostDriver.Click(f, name))
+    End Sub
+
+    <Fact>
+    Public Sub ExtendedItemsShowVisibleItemsComputeAndSave()
+        Dim d As New HostDriver("target=Activity1")
+        Dim classes As String = Nothing, before As Dictionary(Of String, String) = Nothing, after As Dictionary(Of String, String) = Nothing
+        d.Raise("SPS.COM.showInputForm", Sub(f)
+                                              SelectItem(f, "Risk", "Likelihood")
+                                              classes = String.Join(",", HostDriver.Find(Of DataGridView)(f, "dgvClassification").Rows.Cast(Of DataGridViewRow).Select(Function(r) r.DataBoundItem("DispName")))
+                                              before = ExtValues(f)
+                                              HostDriver.Find(Of CheckedListBox)(f, "RlstItemList").SetItemChecked(0, True)
+                                              SelectItem(f, "Data", "Count")
+                                              HostDriver.Find(Of TextBox)(f, "txtExtItemSingle").Text = "5"
+                                              after = ExtValues(f)
+                                              HostDriver.Click(f, "cmdOk")
+                                          End Sub)
+        Assert.Equal("Risk,Data", classes)
+        Assert.False(before.ContainsKey("Old code") OrElse before.ContainsKey("Retired"))
+        Assert.Equal({"B", "60", "Mail;Web", "Internal"}, {before("Risk level"), before("Score"), before("Channels"), before("Data class")})
+        Assert.Equal({"High", "A", "100"}, {after("Likelihood"), after("Risk level"), after("Score")})
+        Dim changes = d.Run.Changes()
+        Assert.Contains("Flow A/Activity1 ext_Likelihood: Low -> High", changes)
+        Assert.Contains("Flow A/Activity1 ext_Count: 3 -> 5", changes)
+        Assert.Contains("Flow A/Activity1 ext_RiskLevel = A", changes)
+        Assert.DoesNotContain(changes, Function(c) c.Contains("ext_Score"))
+    End Sub
+
+    <Fact>
+    Public Sub AnEmptyRequiredExtendedItemKeepsTheFormOpen()
+        Dim d As New HostDriver("target=Activity1")
+        Dim stillOpen As Boolean
+        d.Raise("SPS.COM.showInputForm", Sub(f)
+                                              SelectItem(f, "Risk", "Comment")
+                                              HostDriver.Find(Of TextBox)(f, "txtExtItemSingle").Text = ""
+                                              HostDriver.Click(f, "cmdOk")
+                                              stillOpen = f.Visible
+                                          End Sub)
+        Assert.True(stillOpen)
+        Assert.Single(d.Run.FLX_Parameter.Message.Shown)
+        Assert.Contains("Comment", d.Run.FLX_Parameter.Message.Shown(0))
+        Assert.Empty(d.Run.Changes())
+    End Sub
+
+    <Fact>
+    Public Sub DecisionRouteAndExtendedTextBoxFillTheItems()
+        Dim d As New HostDriver("target=Activity1")
+        Dim question As String = Nothing, result As String = Nothing
+        d.Raise("SPS.COM.showInputForm",
+                Sub(f)
+                    SelectItem(f, "Data", "Data class")
+                    ClickLater(f, "cmdInputDecision")
+                End Sub,
+                Sub(route)
+                    HostDriver.Click(route, "cmdYes")
+                    question = HostDriver.Find(Of TextBox)(route, "txtNextQuestion").Text
+                    HostDriver.Click(route, "cmdYes")
+                End Sub,
+                Sub(f)
+                    result = HostDriver.Find(Of TextBox)(f, "txtDTResult").Text
+                    SelectItem(f, "Risk", "Notes")
+                    ClickLater(f, "cmdExtendExtMulti")
+                End Sub,
+                Sub(box)
+                    HostDriver.Find(Of TextBox)(box, "txtExtendText").Text = "Long note"
+                    HostDriver.Click(box, "cmdOk")
+                End Sub,
+                Sub(f) HostDriver.Click(f, "cmdOk"))
+        Assert.Equal("Is it personal data?", question)
+        Assert.Equal("Personal data", result)
+        Dim changes = d.Run.Changes()
+        Assert.Contains("Flow A/Activity1 bp_DecTree1: 1-2 -> 1-1-1", changes)
+        Assert.Contains("Flow A/Activity1 bp_ResultDecTree1: Internal -> Personal data", changes)
+        Assert.Contains("Flow A/Activity1 ext_Notes = Long note", changes)
+    End Sub
+
+    <Fact>
+    Public Sub DictionaryChoiceFillsTheItemsFromTheEntry()
+        Dim d As New HostDriver("target=Activity1")
+        Dim entries As String = Nothing, comment As String = Nothing
+        d.Raise("SPS.COM.showInputForm",
+                Sub(f) ClickLater(f, "cmdExcelDic"),
+                Sub(dic)
+                    Dim grid = HostDriver.Find(Of DataGridView)(dic, "dgvDictionaryData")
+                    entries = String.Join(",", grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("bp_ShapeName").Value & "/" & r.Cells("bp_ResultDecTree1").Value))
+                    grid.CurrentCell = grid.Rows(1).Cells("bp_ShapeName")
+                    HostDriver.Click(dic, "cmdOk")
+                End Sub,
+                Sub(f)
+                    comment = ExtValues(f)("Comment")
+                    HostDriver.Click(f, "cmdOk")
+                End Sub)
+        Assert.Equal("Order entry/Personal data,Invoice check/Internal", entries)
+        Assert.Equal("Monthly", comment)
+        Dim changes = d.Run.Changes()
+        Assert.Contains("Flow A/Activity1 bp_ShapeName: Activity1 -> Invoice check", changes)
+        Assert.Contains("Flow A/Activity1 bp_DictionaryNumber = 2", changes)
+        Assert.Contains("Flow A/Activity1 bp_DictionaryGroupID = Finance", changes)
+        Assert.Contains("Flow A/Activity1 ext_Comment: Reviewed -> Monthly", changes)
+    End Sub
+
 End Class

@@ -40,6 +40,60 @@ Public Class InputFormsTests
     End Sub
 
     <Fact>
+    Public Sub ActivityFormSavesTheActivitysItems()
+        Dim title As String = Nothing
+        Dim changes = EditAndSave("Activity1", "txtActivityName", "Take the order", "ddlShapeType", "Review", title).Run.Changes()
+        Assert.Equal("BrideNo - Activity", title)
+        Assert.Contains("Flow A/Activity1 bp_ShapeName: Activity1 -> Take the order", changes)
+        Assert.Contains("Flow A/Activity1 bp_ActivityType: Manual -> Review", changes)
+    End Sub
+
+    <Fact>
+    Public Sub AttachListOpensTheAttachedShapesAndNextMovesOn()
+        Dim d As New HostDriver("target=Activity1")
+        Dim listed As String = Nothing, first As String = Nothing, nextOne As String = Nothing
+        Dim prevEnabled, nextEnabled As Boolean
+        d.Raise("SPS.COM.showInputForm",
+                Sub(f)
+                    Dim grid = HostDriver.Find(Of DataGridView)(f, "dgvAttachList")
+                    listed = String.Join(",", grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("dgvcAttachShapeNo").Value) & " " & CStr(r.Cells("dgvcAttachShapeName").Value)))
+                    grid.Rows(1).Selected = True
+                    ClickLater(f, "cmdDetail")
+                End Sub,
+                Sub(f)
+                    first = Text(f, "txtShapeName").Text
+                    prevEnabled = HostDriver.Find(Of Button)(f, "cmdPrev").Enabled
+                    ClickLater(f, "cmdNext")
+                End Sub,
+                Sub(f)
+                    nextOne = Text(f, "txtShapeName").Text
+                    nextEnabled = HostDriver.Find(Of Button)(f, "cmdNext").Enabled
+                End Sub)
+        Assert.Null(d.Run.FLX_Parameter.ErrorInfo)
+        Assert.Equal("0001 Label,0001 Incident,0001 Process", listed)
+        Assert.Equal("Incident1", first)
+        Assert.True(prevEnabled)
+        Assert.Equal("Process1", nextOne)
+        Assert.False(nextEnabled)
+    End Sub
+
+    <Fact>
+    Public Sub AControlsTargetRisksAreListedAndARiskOfAnotherDiagramIsAdded()
+        Dim d As New HostDriver("target=Process1")
+        Dim listed As String = Nothing
+        d.Raise("SPS.COM.showInputForm", Sub(f)
+                                              Dim grid = HostDriver.Find(Of DataGridView)(f, "dgvRiskList")
+                                              listed = String.Join(",", grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(" ", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))))
+                                              Choose(f, "ddlDiagram", "D002  Map B")
+                                              HostDriver.Click(f, "cmdAddRisk")
+                                              HostDriver.Click(f, "cmdOk")
+                                          End Sub)
+        Assert.Null(d.Run.FLX_Parameter.ErrorInfo)
+        Assert.Equal("D001 I0001 Incident1", listed)
+        Assert.Equal({"Flow A/Process1 bp_trFlow2 = D002", "Flow A/Process1 bp_trRisk2 = 2"}, d.Run.Changes().Where(Function(c) c.Contains("bp_tr")))
+    End Sub
+
+    <Fact>
     Public Sub IncidentFormSavesTheIncidentsItems()
         Dim title As String = Nothing
         Dim changes = EditAndSave("Incident1", "txtShapeName", "Lost order", "ddlShapeType", "Legal", title).Run.Changes()
@@ -55,6 +109,144 @@ Public Class InputFormsTests
         Assert.Equal("BrideNo - Activity map", title)
         Assert.Contains("Flow A/Line1 bp_ShapeName: Line1 -> Order map", changes)
         Assert.Contains("Flow A/Line1 bp_Frequency = Weekly", changes)
+    End Sub
+
+    ''' <summary>Opens the target's form, runs the step on it and presses OK; the form's visibility after OK.</summary>
+    Private Shared Function PressOk(d As HostDriver, edit As Action(Of Form)) As Boolean
+        Dim open As Boolean
+        d.Raise("SPS.COM.showInputForm", Sub(f)
+                                              edit(f)
+                                              HostDriver.Click(f, "cmdOk")
+                                              open = f.Visible
+                                          End Sub)
+        Return open
+    End Function
+
+    <Fact>
+    Public Sub AnEmptyRequiredItemShowsTheMessageAndSavesNothing()
+        Dim d As New HostDriver("target=Incident1")
+        Assert.True(PressOk(d, Sub(f) Text(f, "txtShapeName").Text = ""))
+        Assert.Equal({"0101: Enter Name."}, d.Run.FLX_Parameter.Message.Shown)
+        Assert.Empty(d.Run.Changes())
+    End Sub
+
+    <Fact>
+    Public Sub TheShapeNumberIsCheckedAsAShapeNumber()
+        Dim d As New HostDriver("target=Activity1")
+        Assert.True(PressOk(d, Sub(f) Text(f, "txtShapeNumber").Text = "12345"))
+        Assert.Equal({"3403: Shape number takes at most 4 digits: 12345"}, d.Run.FLX_Parameter.Message.Shown)
+        Assert.Empty(d.Run.Changes())
+    End Sub
+
+    <Fact>
+    Public Sub ADiagramIDOfAnotherDiagramIsRefused()
+        Dim d As New HostDriver("target=Flow A")
+        Assert.True(PressOk(d, Sub(f) Text(f, "txtDiagramID").Text = "D002"))
+        Assert.Equal({"0105: The diagram ID D002 is already used by Map B."}, d.Run.FLX_Parameter.Message.Shown)
+        Assert.Empty(d.Run.Changes())
+    End Sub
+
+    <Fact>
+    Public Sub ALockedDocumentIsShownReadOnlyAndNotSaved()
+        Dim d As New HostDriver("target=Incident1")
+        d.Run.App.ActiveDiagram.Document.Locked = True
+        Dim locked As String = Nothing
+        Assert.False(PressOk(d, Sub(f)
+                                    locked = $"{Text(f, "txtShapeName").ReadOnly} {HostDriver.Find(Of ComboBox)(f, "ddlShapeType").Enabled} {HostDriver.Find(Of Button)(f, "cmdCopyProp").Enabled}"
+                                    Text(f, "txtShapeName").Text = "Lost order"
+                                End Sub))
+        Assert.Equal("True False False", locked)
+        Assert.Empty(d.Run.Changes())
+    End Sub
+
+    <Fact>
+    Public Sub AnItemUnderAHiddenParentIsHidden()
+        Dim items As New DataTable
+        For Each c In {"ShapeId", "Id", "Attribute", "ParentItemShapeId", "ParentItemId"}
+            items.Columns.Add(c)
+        Next
+        Dim page = items.Rows.Add("3", "1", "Hide", "0", "0")
+        Dim group = items.Rows.Add("3", "2", "Enable", "3", "1")
+        Dim item = items.Rows.Add("3", "3", "Enable", "3", "2")
+        Dim orphan = items.Rows.Add("3", "4", "Enable", "3", "9")
+        Assert.False(BrideNo.clsFormControl.isItemVisible(item, items))
+        Assert.True(BrideNo.clsFormControl.isItemVisible(orphan, items))
+        page("Attribute") = "Enable"
+        Assert.True(BrideNo.clsFormControl.isItemVisible(item, items))
+    End Sub
+
+    <Fact>
+    Public Sub TheExtendTextBoxEditsTheItemsText()
+        Dim d As New HostDriver("target=Incident1")
+        Dim shown As String = Nothing
+        d.Raise("SPS.COM.showInputForm",
+                Sub(f) ClickLater(f, "cmdExtendIncidentContent"),
+                Sub(f)
+                    shown = Text(f, "txtExtendText").Text
+                    Text(f, "txtExtendText").Text = "Order lost twice"
+                    HostDriver.Click(f, "cmdOk")
+                    Dim parent = Application.OpenForms(0)
+                    parent.BeginInvoke(Sub() HostDriver.Click(parent, "cmdOk"))
+                End Sub)
+        Assert.Equal("Order lost", shown)
+        Assert.Contains("Flow A/Incident1 bp_ShapeDetail: Order lost -> Order lost twice", d.Run.Changes())
+    End Sub
+
+    <Fact>
+    Public Sub TheItemListChoiceAddsTheChosenValues()
+        Dim d As New HostDriver("target=Activity1")
+        Dim listed As String = Nothing, landed As String = Nothing
+        d.Raise("SPS.COM.showInputForm",
+                Sub(f)
+                    Text(f, "txtDicItem1").Text = ""
+                    ClickLater(f, "cmdDicItem1")
+                End Sub,
+                Sub(f)
+                    Dim grid = HostDriver.Find(Of DataGridView)(f, "dgvItemList")
+                    listed = String.Join(",", grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)))
+                    grid.ClearSelection()
+                    grid.Rows(1).Selected = True
+                    grid.Rows(2).Selected = True
+                    HostDriver.Click(f, "cmdOk")
+                    landed = Text(Application.OpenForms(0), "txtDicItem1").Text
+                End Sub)
+        Assert.Equal("ERP,CRM,Mail", listed)
+        Assert.Equal("CRM" & vbCrLf & "Mail" & vbCrLf, landed)
+    End Sub
+
+    <Fact>
+    Public Sub TheCopyDialogCopiesTheActivitysValues()
+        Dim d As New HostDriver("target=Incident1")
+        Dim listed As String = Nothing, landed As String = Nothing
+        d.Raise("SPS.COM.showInputForm",
+                Sub(f) ClickLater(f, "cmdCopyProp"),
+                Sub(f)
+                    Dim grid = HostDriver.Find(Of DataGridView)(f, "dgvCopyItem")
+                    Dim rows = grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CType(r.DataBoundItem, DataRowView)).ToList()
+                    listed = String.Join(",", rows.Select(Function(r) r("COPYITEMNAME") & "=" & r("COPYITEMVALUE")))
+                    rows(1)("CHECKED") = True
+                    HostDriver.Click(f, "cmdOk")
+                    landed = Text(Application.OpenForms(0), "txtDicItem1").Text
+                End Sub)
+        Assert.Equal("Content=Receive the order,Cause=Customer call,Effect=", listed)
+        Assert.Equal("Customer call", landed)
+    End Sub
+
+    <Fact>
+    Public Sub TheControlListListsTheShapesTargetingTheRiskAndOpensThem()
+        Dim d As New HostDriver("target=Incident1")
+        Dim listed As String = Nothing, opened As String = Nothing
+        d.Raise("SPS.COM.showInputForm",
+                Sub(f) ClickLater(f, "cmdControlList"),
+                Sub(f)
+                    Dim grid = HostDriver.Find(Of DataGridView)(f, "dgvTargetSourceList")
+                    listed = String.Join(",", grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value & " / " & r.Cells(1).Value))
+                    ClickLater(CType(f, Form), "cmdDetail")
+                End Sub,
+                Sub(f) opened = Text(f, "txtShapeName").Text)
+        Assert.Null(d.Run.FLX_Parameter.ErrorInfo)
+        Assert.Equal("D001  Flow A / 0001  Process1", listed)
+        Assert.Equal("Process1", opened)
     End Sub
 
 End Class

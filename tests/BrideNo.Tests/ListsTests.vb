@@ -72,6 +72,28 @@ Public Class ListsTests
         Assert.Equal("Activity2", CType(d.Run.FLX_Parameter.TargetIgrafxObj, IGrafx.DiagramObject).ObjectName)
     End Sub
 
+    ''' <summary>clsList.getTargetInputForm with an offset: Next moves to the list's next row.</summary>
+    <Fact>
+    Public Sub InputFormsNextWalksTheShapeList()
+        Dim d As New HostDriver()
+        Dim walked As New List(Of String)
+        Dim target = Function() CType(d.Run.FLX_Parameter.TargetIgrafxObj, IGrafx.DiagramObject).ObjectName
+        d.Raise("SPS.COM.showShapeList",
+                Sub(f)
+                    Choose(HostDriver.Find(Of ComboBox)(f, "ddlShape"), "Activity")
+                    DoubleClickRow(Grid(f, "dgvShapeList"), 0)
+                End Sub,
+                Sub(f)
+                    walked.Add(target())
+                    ClickLater(f, "cmdNext")
+                End Sub,
+                Sub(f)
+                    walked.Add(target() & " " & HostDriver.Find(Of Button)(f, "cmdNext").Enabled)
+                End Sub)
+        Assert.Null(d.Run.FLX_Parameter.ErrorInfo)
+        Assert.Equal({"Activity1", "Activity2 False"}, walked)
+    End Sub
+
     <Fact>
     Public Sub ShapeListQueriesOnAnItemsValue()
         Dim d As New HostDriver()
@@ -129,6 +151,20 @@ Public Class ListsTests
         Assert.Equal("next step,risk memo", descriptions)
         Assert.Contains("Flow A/Incident1 link1: docs/risk.txt (risk memo) -> docs/risk2.txt (risk memo)", d.Run.Changes())
         Assert.Equal({"execLink: Incident1 -> docs/risk2.txt"}, d.Run.FLX_Parameter.Handed)
+    End Sub
+
+    <Fact>
+    Public Sub LinkDetailsNextShowsTheNextLink()
+        Dim d As New HostDriver()
+        Dim shown As New List(Of String)
+        d.Raise("SPS.COM.showShapeLinkList",
+                Sub(f) ClickLater(f, "cmdDetail"),
+                Sub(f)
+                    shown.Add(HostDriver.Find(Of TextBox)(f, "txtLinkInfo").Text)
+                    HostDriver.Click(f, "cmdNext")
+                    shown.Add(HostDriver.Find(Of TextBox)(f, "txtLinkInfo").Text & " " & HostDriver.Find(Of Button)(f, "cmdNext").Enabled)
+                End Sub)
+        Assert.Equal({"next step", "risk memo False"}, shown)
     End Sub
 
     <Fact>

@@ -73,11 +73,13 @@ Public Class VersionZipTests
         d.Raise("SPS.COM.showVersionInfo",
                 Sub(f) ClickLater(f, "cmdCustImport"),
                 Sub(f)
+                    Console.WriteLine("STEP2 " & f.Name)
                     HostDriver.Find(Of TextBox)(f, "txtSrcFile").Text = " "
                     HostDriver.Click(f, "cmdExecuteImport")
                     Import(f, file)
                 End Sub,
                 Sub(f)
+                    Console.WriteLine("STEP3 " & f.Name)
                     shownDate = HostDriver.Find(Of TextBox)(f, "txtMakeDate").Text
                     HostDriver.Click(f, "cmdExecuteImport")
                 End Sub)
