@@ -73,13 +73,11 @@ Public Class VersionZipTests
         d.Raise("SPS.COM.showVersionInfo",
                 Sub(f) ClickLater(f, "cmdCustImport"),
                 Sub(f)
-                    Console.WriteLine("STEP2 " & f.Name)
                     HostDriver.Find(Of TextBox)(f, "txtSrcFile").Text = " "
                     HostDriver.Click(f, "cmdExecuteImport")
                     Import(f, file)
                 End Sub,
                 Sub(f)
-                    Console.WriteLine("STEP3 " & f.Name)
                     shownDate = HostDriver.Find(Of TextBox)(f, "txtMakeDate").Text
                     HostDriver.Click(f, "cmdExecuteImport")
                 End Sub)
@@ -120,6 +118,9 @@ Public Class VersionZipTests
                     forms.Add(f)
                     Import(f, notCustomisation)
                 End Sub)
+        ' Mono leaves a quit message behind the dialogs closed by the error handler; take it here so
+        ' that the next test's dialog does not end at once.
+        Application.DoEvents()
         Assert.Equal("-20000", d.Run.FLX_Parameter.ErrorInfo.Number)
         Assert.StartsWith("Not a customisation file: " & notCustomisation, d.Run.FLX_Parameter.ErrorInfo.Description)
         Assert.All(forms, Sub(f) Assert.True(f.IsDisposed))
