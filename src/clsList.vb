@@ -133,14 +133,14 @@ Public Class clsList
             Optional ByVal p_objCurrentForm As frmBaseShapeItemIO = Nothing)
 
         ' If the form to open is already the current one, it is re-initialised in place. Otherwise
-        ' the current form is disposed first and the new one is shown modally. init is late-bound
-        ' because the parameter is typed Object.
+        ' the current form is closed first (ending its modal loop) and the new one is shown modally.
+        ' init is late-bound because the parameter is typed Object.
         If (p_objOpenForm IsNot Nothing) Then
             If (p_objCurrentForm IsNot Nothing) Then
                 If (p_objCurrentForm Is p_objOpenForm) Then
                     p_objOpenForm.init()
                 Else
-                    p_objCurrentForm.Dispose()
+                    p_objCurrentForm.Close()
                     p_objOpenForm.ShowDialog()
                 End If
             Else

@@ -41,8 +41,10 @@ Partial Public Class clsList
 
                         If Not (drText Is Nothing) Then
                             ' Visible is False while the form or any parent is hidden, so such
-                            ' boxes are left out.
-                            If objTextBox.Enabled = True And objTextBox.Visible = True Then
+                            ' boxes are left out. The input form below this dialog is already
+                            ' disabled for the modal dialog, so only a box disabled on an enabled
+                            ' form is left out as disabled.
+                            If (objTextBox.Enabled = True Or objTextBox.FindForm.Enabled = False) And objTextBox.Visible = True Then
                                 If drText.Table.Columns.Contains("CustomDataName") Then
                                     objRowCopy = objDtCopysInfo.NewRow
                                     objRowCopy.Item(Column.CHECKED) = False

@@ -106,6 +106,8 @@ Public Class ExtItemsTests
                                               classes = String.Join(",", HostDriver.Find(Of DataGridView)(f, "dgvClassification").Rows.Cast(Of DataGridViewRow).Select(Function(r) r.DataBoundItem("DispName")))
                                               before = ExtValues(f)
                                               HostDriver.Find(Of CheckedListBox)(f, "RlstItemList").SetItemChecked(0, True)
+                                              SelectItem(f, "Risk", "Channels")
+                                              HostDriver.Find(Of CheckedListBox)(f, "ClstItemList").SetItemChecked(1, True)
                                               SelectItem(f, "Data", "Count")
                                               HostDriver.Find(Of TextBox)(f, "txtExtItemSingle").Text = "5"
                                               after = ExtValues(f)
@@ -119,6 +121,7 @@ Public Class ExtItemsTests
         Assert.Contains("Flow A/Activity1 ext_Likelihood: Low -> High", changes)
         Assert.Contains("Flow A/Activity1 ext_Count: 3 -> 5", changes)
         Assert.Contains("Flow A/Activity1 ext_RiskLevel = A", changes)
+        Assert.Contains("Flow A/Activity1 ext_Channels: Mail;Web -> Mail;Phone;Web", changes)
         Assert.DoesNotContain(changes, Function(c) c.Contains("ext_Score"))
     End Sub
 
@@ -193,6 +196,22 @@ Public Class ExtItemsTests
         Assert.Contains("Flow A/Activity1 bp_DictionaryNumber = 2", changes)
         Assert.Contains("Flow A/Activity1 bp_DictionaryGroupID = Finance", changes)
         Assert.Contains("Flow A/Activity1 ext_Comment: Reviewed -> Monthly", changes)
+    End Sub
+
+    <Fact>
+    Public Sub ExtendedItemsOfALockedDocumentAreReadOnly()
+        Dim d As New HostDriver("target=Activity1")
+        d.Run.App.ActiveDiagram.Document.Locked = True
+        Dim textReadOnly As Boolean, answerEnabled, dictionaryEnabled As Boolean
+        d.Raise("SPS.COM.showInputForm", Sub(f)
+                                              SelectItem(f, "Risk", "Comment")
+                                              textReadOnly = HostDriver.Find(Of TextBox)(f, "txtExtItemSingle").ReadOnly
+                                              SelectItem(f, "Data", "Data class")
+                                              answerEnabled = HostDriver.Find(Of Button)(f, "cmdInputDecision").Enabled
+                                              dictionaryEnabled = HostDriver.Find(Of Button)(f, "cmdExcelDic").Enabled
+                                          End Sub)
+        Assert.True(textReadOnly)
+        Assert.False(answerEnabled OrElse dictionaryEnabled)
     End Sub
 
 End Class

@@ -34,9 +34,10 @@ Public Class InputFormsTests
     Public Sub DiagramFormSavesTheDiagramsItems()
         Dim title As String = Nothing
         Dim changes = EditAndSave("Flow A", "txtDiagramID", "D010", "ddlDiagramType", "Activity map", title).Run.Changes()
-        Assert.Equal("BrideNo - 文書情報", title)
+        Assert.Equal("BrideNo - Diagram", title)
         Assert.Contains("Flow A bp_DiagramID: D001 -> D010", changes)
         Assert.Contains("Flow A bp_DiagramTypeID: 1 -> 2", changes)
+        Assert.Contains("Flow A/Process1 bp_trFlow1: D001 -> D010", changes)
     End Sub
 
     <Fact>
@@ -57,7 +58,8 @@ Public Class InputFormsTests
                 Sub(f)
                     Dim grid = HostDriver.Find(Of DataGridView)(f, "dgvAttachList")
                     listed = String.Join(",", grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("dgvcAttachShapeNo").Value) & " " & CStr(r.Cells("dgvcAttachShapeName").Value)))
-                    grid.Rows(1).Selected = True
+                    HostDriver.Find(Of TabControl)(f, "tabItem").SelectedTab = CType(grid.Parent, TabPage)
+                    grid.CurrentCell = grid.Rows(1).Cells(0)
                     ClickLater(f, "cmdDetail")
                 End Sub,
                 Sub(f)
@@ -85,6 +87,7 @@ Public Class InputFormsTests
                                               Dim grid = HostDriver.Find(Of DataGridView)(f, "dgvRiskList")
                                               listed = String.Join(",", grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(" ", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))))
                                               Choose(f, "ddlDiagram", "D002  Map B")
+                                              Choose(f, "ddlTargetRisk", "I0002" & vbTab & "Incident2")
                                               HostDriver.Click(f, "cmdAddRisk")
                                               HostDriver.Click(f, "cmdOk")
                                           End Sub)
@@ -228,7 +231,7 @@ Public Class InputFormsTests
                     HostDriver.Click(f, "cmdOk")
                     landed = Text(Application.OpenForms(0), "txtDicItem1").Text
                 End Sub)
-        Assert.Equal("Content=Receive the order,Cause=Customer call,Effect=", listed)
+        Assert.Equal("Content=Receive the order,Cause=Customer call,Effect=,Measure=", listed)
         Assert.Equal("Customer call", landed)
     End Sub
 

@@ -30,22 +30,35 @@ Public Class ListsTests
         combo.SelectedIndex = combo.FindStringExact(text)
     End Sub
 
+    ''' <summary>
+    ''' Runs a list job: before runs on the list (filters, reads), then the row is selected and
+    ''' double-clicked. Returns the form that opened; the job must end without an error.
+    ''' </summary>
+    Private Shared Function OpenFromList(d As HostDriver, eventId As String, gridName As String, row As Integer, before As Action(Of Form, DataGridView)) As Form
+        Dim opened As Form = Nothing
+        d.Raise(eventId,
+                Sub(f)
+                    Dim g = Grid(f, gridName)
+                    before(f, g)
+                    SelectRow(g, row)
+                    DoubleClickRow(g, row)
+                End Sub,
+                Sub(f) opened = f)
+        Assert.Null(d.Run.FLX_Parameter.ErrorInfo)
+        Return opened
+    End Function
+
+    Private Shared Function TargetName(d As HostDriver) As String
+        Return CType(d.Run.FLX_Parameter.TargetIgrafxObj, IGrafx.DiagramObject).ObjectName
+    End Function
+
     <Fact>
     Public Sub DiagramListShowsTheDiagramsAndOpensTheChosenOnesInfo()
         Dim d As New HostDriver()
         Dim names As String = Nothing
-        Dim opened As Form = Nothing
-        d.Raise("SPS.COM.showDiagramList",
-                Sub(f)
-                    Dim g = Grid(f, "dgvDiagramList")
-                    names = Shown(g, "3")
-                    SelectRow(g, 1)
-                    DoubleClickRow(g, 1)
-                End Sub,
-                Sub(f) opened = f)
+        Dim opened = OpenFromList(d, "SPS.COM.showDiagramList", "dgvDiagramList", 1, Sub(f, g) names = Shown(g, "3"))
         Assert.Equal("Flow A,Map B,Flow C", names)
         Assert.Equal("Map B", d.Run.App.ActiveDiagram.Name)
-        Assert.Null(d.Run.FLX_Parameter.ErrorInfo)
         Assert.IsType(Of BrideNo.frmDiagramInfo)(opened)
         Assert.Same(d.Run.App.ActiveDiagram, d.Run.FLX_Parameter.TargetIgrafxObj)
     End Sub
@@ -54,22 +67,16 @@ Public Class ListsTests
     Public Sub ShapeListFilteredByShapeTypeOpensTheShapesInputForm()
         Dim d As New HostDriver()
         Dim all As String = Nothing, activities As String = Nothing
-        Dim opened As Form = Nothing
-        d.Raise("SPS.COM.showShapeList",
-                Sub(f)
-                    Dim g = Grid(f, "dgvShapeList")
-                    all = Shown(g, "SHAPENAME")
-                    Choose(HostDriver.Find(Of ComboBox)(f, "ddlShape"), "Activity")
-                    activities = Shown(g, "SHAPENAME")
-                    SelectRow(g, 1)
-                    DoubleClickRow(g, 1)
-                End Sub,
-                Sub(f) opened = f)
+        Dim opened = OpenFromList(d, "SPS.COM.showShapeList", "dgvShapeList", 1,
+                                  Sub(f, g)
+                                      all = Shown(g, "SHAPENAME")
+                                      Choose(HostDriver.Find(Of ComboBox)(f, "ddlShape"), "Activity")
+                                      activities = Shown(g, "SHAPENAME")
+                                  End Sub)
         Assert.Equal("Flow A,Activity1,Activity2,Label1,Incident1,Process1,Line1,Detail1", all)
         Assert.Equal("Activity1,Activity2", activities)
-        Assert.Null(d.Run.FLX_Parameter.ErrorInfo)
         Assert.IsType(Of BrideNo.frmActivityInfo)(opened)
-        Assert.Equal("Activity2", CType(d.Run.FLX_Parameter.TargetIgrafxObj, IGrafx.DiagramObject).ObjectName)
+        Assert.Equal("Activity2", TargetName(d))
     End Sub
 
     ''' <summary>clsList.getTargetInputForm with an offset: Next moves to the list's next row.</summary>
@@ -77,18 +84,17 @@ Public Class ListsTests
     Public Sub InputFormsNextWalksTheShapeList()
         Dim d As New HostDriver()
         Dim walked As New List(Of String)
-        Dim target = Function() CType(d.Run.FLX_Parameter.TargetIgrafxObj, IGrafx.DiagramObject).ObjectName
         d.Raise("SPS.COM.showShapeList",
                 Sub(f)
                     Choose(HostDriver.Find(Of ComboBox)(f, "ddlShape"), "Activity")
                     DoubleClickRow(Grid(f, "dgvShapeList"), 0)
                 End Sub,
                 Sub(f)
-                    walked.Add(target())
+                    walked.Add(TargetName(d))
                     ClickLater(f, "cmdNext")
                 End Sub,
                 Sub(f)
-                    walked.Add(target() & " " & HostDriver.Find(Of Button)(f, "cmdNext").Enabled)
+                    walked.Add(TargetName(d) & " " & HostDriver.Find(Of Button)(f, "cmdNext").Enabled)
                 End Sub)
         Assert.Null(d.Run.FLX_Parameter.ErrorInfo)
         Assert.Equal({"Activity1", "Activity2 False"}, walked)
@@ -183,19 +189,10 @@ Public Class ListsTests
     Public Sub ConsistencyListShowsTheFaultsAndOpensTheShapeAtFault()
         Dim d As New HostDriver()
         Dim errors As String = Nothing
-        Dim opened As Form = Nothing
-        d.Raise("SPS.COM.showCheckConsistencyList",
-                Sub(f)
-                    Dim g = Grid(f, "dgvCheckErrorList")
-                    errors = Shown(g, "ERRORINFO")
-                    SelectRow(g, 1)
-                    DoubleClickRow(g, 1)
-                End Sub,
-                Sub(f) opened = f)
+        Dim opened = OpenFromList(d, "SPS.COM.showCheckConsistencyList", "dgvCheckErrorList", 1, Sub(f, g) errors = Shown(g, "ERRORINFO"))
         Assert.Equal("Shape number 0003 is used twice,The shape number is not entered", errors)
-        Assert.Null(d.Run.FLX_Parameter.ErrorInfo)
         Assert.IsType(Of BrideNo.frmIncidentInfo)(opened)
-        Assert.Equal("Incident3", CType(d.Run.FLX_Parameter.TargetIgrafxObj, IGrafx.DiagramObject).ObjectName)
+        Assert.Equal("Incident3", TargetName(d))
     End Sub
 
     ''' <summary>Re-check lists the faults left; with none left the list closes.</summary>
