@@ -49,13 +49,13 @@ Partial Public Class HostParameter
         Return r
     End Function
 
-    ''' <summary>The shape types to choose from in the shape list, for the active diagram's type.</summary>
+    ''' <summary>
+    ''' The shape types to choose from in the shape list; DiagramTypeId is the active diagram's type
+    ''' where the shape table has none.
+    ''' </summary>
     Public Function getShapes4frmShapeList() As Object
         Dim dt = Data.Rows("Shape", "", "DisplayOrder")
-        If Not dt.Columns.Contains("DiagramTypeId") Then dt.Columns.Add("DiagramTypeId", GetType(String))
-        For Each r As DataRow In dt.Rows
-            r("DiagramTypeId") = Enviroment.DiagramType
-        Next
+        If Not dt.Columns.Contains("DiagramTypeId") Then dt.Columns.Add("DiagramTypeId", GetType(String), "'" & Enviroment.DiagramType.Replace("'", "''") & "'")
         Return HostData.ToRecordset(dt)
     End Function
 
