@@ -38,7 +38,7 @@ Partial Public Class HostParameter
             Dim doc = App.Documents(d)
             For i = 1 To doc.Diagrams.Count
                 Dim dia = doc.Diagrams(i)
-                Dim typeId = getTargetCustomDataValue(dia, "bp_DiagramTypeID")
+                Dim typeId = getTargetCustomDataValue(dia, "bp_DiagramType")
                 If diagramType <> "" AndAlso typeId <> diagramType Then Continue For
                 Dim types = Data("DiagramType").Select("Id = '" & typeId.Replace("'", "''") & "'")
                 dt.Rows.Add(getTargetCustomDataValue(dia, "bp_DiagramID"), typeId,

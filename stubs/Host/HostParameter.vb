@@ -203,11 +203,11 @@ Public Class HostEnvironment
     Public Sub New(host As HostParameter)
         _host = host
     End Sub
-    ''' <summary>The active diagram's diagram type (its custom data bp_DiagramTypeID), until a job sets another.</summary>
+    ''' <summary>The active diagram's diagram type (its custom data bp_DiagramType), until a job sets another.</summary>
     Private _diagramType As String
     Public Property DiagramType As String
         Get
-            Return If(_diagramType, _host.getTargetCustomDataValue(_host.App.ActiveDiagram, "bp_DiagramTypeID"))
+            Return If(_diagramType, _host.getTargetCustomDataValue(_host.App.ActiveDiagram, "bp_DiagramType"))
         End Get
         Set(value As String)
             _diagramType = value

@@ -36,7 +36,7 @@ Public Class InputFormsTests
         Dim changes = EditAndSave("Flow A", "txtDiagramID", "D010", "ddlDiagramType", "Activity map", title).Run.Changes()
         Assert.Equal("BrideNo - Diagram", title)
         Assert.Contains("Flow A bp_DiagramID: D001 -> D010", changes)
-        Assert.Contains("Flow A bp_DiagramTypeID: 1 -> 2", changes)
+        Assert.Contains("Flow A bp_DiagramType: 1 -> 2", changes)
         Assert.Contains("Flow A/Process1 bp_trFlow1: D001 -> D010", changes)
     End Sub
 
