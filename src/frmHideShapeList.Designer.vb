@@ -45,7 +45,7 @@ Partial Class frmHideShapeList
         Me.cmdOk.Name = "cmdOk"
         Me.cmdOk.Size = New System.Drawing.Size(84, 29)
         Me.cmdOk.TabIndex = 1
-        Me.cmdOk.Text = "cmdOK"
+        Me.cmdOk.Text = "OK"
         Me.cmdOk.UseVisualStyleBackColor = True
         '
         'dgvShapeList
