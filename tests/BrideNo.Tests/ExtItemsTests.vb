@@ -92,11 +92,6 @@ Public Class ExtItemsTests
         Return table.Rows.Cast(Of DataRow).ToDictionary(Function(r) CStr(r("DispName")), Function(r) r("CustomDataValueDisp").ToString)
     End Function
 
-    ''' <summary>Clicks a button once the current step has returned (for buttons that open a dialog).</summary>
-    Private Shared Sub ClickLater(f As Form, name As String)
-        f.BeginInvoke(Sub() HostDriver.Click(f, name))
-    End Sub
-
     <Fact>
     Public Sub ExtendedItemsShowVisibleItemsComputeAndSave()
         Dim d As New HostDriver("target=Activity1")
@@ -148,7 +143,7 @@ Public Class ExtItemsTests
         d.Raise("SPS.COM.showInputForm",
                 Sub(f)
                     SelectItem(f, "Data", "Data class")
-                    ClickLater(f, "cmdInputDecision")
+                    HostDriver.ClickLater(f, "cmdInputDecision")
                 End Sub,
                 Sub(route)
                     HostDriver.Click(route, "cmdYes")
@@ -158,7 +153,7 @@ Public Class ExtItemsTests
                 Sub(f)
                     result = HostDriver.Find(Of TextBox)(f, "txtDTResult").Text
                     SelectItem(f, "Risk", "Notes")
-                    ClickLater(f, "cmdExtendExtMulti")
+                    HostDriver.ClickLater(f, "cmdExtendExtMulti")
                 End Sub,
                 Sub(box)
                     HostDriver.Find(Of TextBox)(box, "txtExtendText").Text = "Long note"
@@ -178,7 +173,7 @@ Public Class ExtItemsTests
         Dim d As New HostDriver("target=Activity1")
         Dim entries As String = Nothing, comment As String = Nothing
         d.Raise("SPS.COM.showInputForm",
-                Sub(f) ClickLater(f, "cmdExcelDic"),
+                Sub(f) HostDriver.ClickLater(f, "cmdExcelDic"),
                 Sub(dic)
                     Dim grid = HostDriver.Find(Of DataGridView)(dic, "dgvDictionaryData")
                     entries = String.Join(",", grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("bp_ShapeName").Value & "/" & r.Cells("bp_ResultDecTree1").Value))

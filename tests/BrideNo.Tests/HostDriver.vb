@@ -63,6 +63,19 @@ Public Class HostDriver
         Return CType(found(0), T)
     End Function
 
+    ''' <summary>
+    ''' Clicks a button once the current step has returned, for buttons that open a dialog. A timer,
+    ''' not BeginInvoke: under Mono BeginInvoke swallows an exception that the click throws.
+    ''' </summary>
+    Public Shared Sub ClickLater(form As Control, buttonName As String)
+        Dim timer As New Timer With {.Interval = 1}
+        AddHandler timer.Tick, Sub()
+                                   timer.Dispose()
+                                   Click(form, buttonName)
+                               End Sub
+        timer.Start()
+    End Sub
+
     Public Shared Sub Click(form As Control, buttonName As String)
         Find(Of Button)(form, buttonName).PerformClick()
     End Sub

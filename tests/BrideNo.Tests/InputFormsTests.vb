@@ -10,11 +10,6 @@ Public Class InputFormsTests
         combo.SelectedIndex = combo.FindStringExact(value)
     End Sub
 
-    ''' <summary>Clicks a button once the current step has returned (for buttons that open a dialog).</summary>
-    Private Shared Sub ClickLater(f As Form, name As String)
-        f.BeginInvoke(Sub() HostDriver.Click(f, name))
-    End Sub
-
     ''' <summary>Opens the target's form, changes one text and one list item and presses OK.</summary>
     Private Shared Function EditAndSave(target As String, textBox As String, value As String, combo As String, choice As String, ByRef title As String) As HostDriver
         Dim d As New HostDriver("target=" & target)
@@ -60,12 +55,12 @@ Public Class InputFormsTests
                     listed = String.Join(",", grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("dgvcAttachShapeNo").Value) & " " & CStr(r.Cells("dgvcAttachShapeName").Value)))
                     HostDriver.Find(Of TabControl)(f, "tabItem").SelectedTab = CType(grid.Parent, TabPage)
                     grid.CurrentCell = grid.Rows(1).Cells(0)
-                    ClickLater(f, "cmdDetail")
+                    HostDriver.ClickLater(f, "cmdDetail")
                 End Sub,
                 Sub(f)
                     first = Text(f, "txtShapeName").Text
                     prevEnabled = HostDriver.Find(Of Button)(f, "cmdPrev").Enabled
-                    ClickLater(f, "cmdNext")
+                    HostDriver.ClickLater(f, "cmdNext")
                 End Sub,
                 Sub(f)
                     nextOne = Text(f, "txtShapeName").Text
@@ -183,7 +178,7 @@ Public Class InputFormsTests
         Dim d As New HostDriver("target=Incident1")
         Dim shown As String = Nothing
         d.Raise("SPS.COM.showInputForm",
-                Sub(f) ClickLater(f, "cmdExtendIncidentContent"),
+                Sub(f) HostDriver.ClickLater(f, "cmdExtendIncidentContent"),
                 Sub(f)
                     shown = Text(f, "txtExtendText").Text
                     Text(f, "txtExtendText").Text = "Order lost twice"
@@ -202,7 +197,7 @@ Public Class InputFormsTests
         d.Raise("SPS.COM.showInputForm",
                 Sub(f)
                     Text(f, "txtDicItem1").Text = ""
-                    ClickLater(f, "cmdDicItem1")
+                    HostDriver.ClickLater(f, "cmdDicItem1")
                 End Sub,
                 Sub(f)
                     Dim grid = HostDriver.Find(Of DataGridView)(f, "dgvItemList")
@@ -222,7 +217,7 @@ Public Class InputFormsTests
         Dim d As New HostDriver("target=Incident1")
         Dim listed As String = Nothing, landed As String = Nothing
         d.Raise("SPS.COM.showInputForm",
-                Sub(f) ClickLater(f, "cmdCopyProp"),
+                Sub(f) HostDriver.ClickLater(f, "cmdCopyProp"),
                 Sub(f)
                     Dim grid = HostDriver.Find(Of DataGridView)(f, "dgvCopyItem")
                     Dim rows = grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CType(r.DataBoundItem, DataRowView)).ToList()
@@ -240,11 +235,11 @@ Public Class InputFormsTests
         Dim d As New HostDriver("target=Incident1")
         Dim listed As String = Nothing, opened As String = Nothing
         d.Raise("SPS.COM.showInputForm",
-                Sub(f) ClickLater(f, "cmdControlList"),
+                Sub(f) HostDriver.ClickLater(f, "cmdControlList"),
                 Sub(f)
                     Dim grid = HostDriver.Find(Of DataGridView)(f, "dgvTargetSourceList")
                     listed = String.Join(",", grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value & " / " & r.Cells(1).Value))
-                    ClickLater(CType(f, Form), "cmdDetail")
+                    HostDriver.ClickLater(CType(f, Form), "cmdDetail")
                 End Sub,
                 Sub(f) opened = Text(f, "txtShapeName").Text)
         Assert.Null(d.Run.FLX_Parameter.ErrorInfo)

@@ -22,10 +22,6 @@ Public Class ListsTests
         grid.BeginInvoke(Sub() onDoubleClick.Invoke(grid, {New DataGridViewCellEventArgs(0, index)}))
     End Sub
 
-    Private Shared Sub ClickLater(form As Form, buttonName As String)
-        form.BeginInvoke(Sub() HostDriver.Click(form, buttonName))
-    End Sub
-
     Private Shared Sub Choose(combo As ComboBox, text As String)
         combo.SelectedIndex = combo.FindStringExact(text)
     End Sub
@@ -91,7 +87,7 @@ Public Class ListsTests
                 End Sub,
                 Sub(f)
                     walked.Add(TargetName(d))
-                    ClickLater(f, "cmdNext")
+                    HostDriver.ClickLater(f, "cmdNext")
                 End Sub,
                 Sub(f)
                     walked.Add(TargetName(d) & " " & HostDriver.Find(Of Button)(f, "cmdNext").Enabled)
@@ -147,7 +143,7 @@ Public Class ListsTests
                     Dim g = Grid(f, "dgvShapeLinkList")
                     descriptions = Shown(g, "LINK_INFO")
                     SelectRow(g, 1)
-                    ClickLater(f, "cmdDetail")
+                    HostDriver.ClickLater(f, "cmdDetail")
                 End Sub,
                 Sub(f)
                     HostDriver.Find(Of TextBox)(f, "txtLinkTo").Text = "docs/risk2.txt"
@@ -164,7 +160,7 @@ Public Class ListsTests
         Dim d As New HostDriver()
         Dim shown As New List(Of String)
         d.Raise("SPS.COM.showShapeLinkList",
-                Sub(f) ClickLater(f, "cmdDetail"),
+                Sub(f) HostDriver.ClickLater(f, "cmdDetail"),
                 Sub(f)
                     shown.Add(HostDriver.Find(Of TextBox)(f, "txtLinkInfo").Text)
                     HostDriver.Click(f, "cmdNext")

@@ -17,10 +17,6 @@ Public Class PatternsTests
     End Sub
 
     ''' <summary>Clicks once the step has returned (the dialog it opens is modal).</summary>
-    Private Shared Sub ClickLater(form As Form, buttonName As String)
-        form.BeginInvoke(Sub() HostDriver.Click(form, buttonName))
-    End Sub
-
     <Fact>
     Public Sub PatternMainteAddsMovesAndDeletesPatterns()
         Dim d As New HostDriver()
@@ -28,7 +24,7 @@ Public Class PatternsTests
         d.Raise("SPS.COM.showPatternMainte",
                 Sub(f)
                     SelectRow(Grid(f, "dgvPattern"), 0)
-                    ClickLater(f, "cmdAdd")
+                    HostDriver.ClickLater(f, "cmdAdd")
                 End Sub,
                 Sub(f)
                     HostDriver.Find(Of TextBox)(f, "txtPatternName").Text = "P3"
@@ -53,7 +49,7 @@ Public Class PatternsTests
     Public Sub EmptyAndDuplicateNamesAreRefused()
         Dim d As New HostDriver()
         d.Raise("SPS.COM.showPatternMainte",
-                Sub(f) ClickLater(f, "cmdAdd"),
+                Sub(f) HostDriver.ClickLater(f, "cmdAdd"),
                 Sub(f)
                     HostDriver.Click(f, "cmdOk")
                     HostDriver.Find(Of TextBox)(f, "txtPatternName").Text = " Exceptions "
@@ -72,7 +68,7 @@ Public Class PatternsTests
         d.Raise("SPS.COM.showPatternMainte",
                 Sub(f)
                     SelectRow(Grid(f, "dgvPattern"), 1)
-                    ClickLater(f, "cmdEdit")
+                    HostDriver.ClickLater(f, "cmdEdit")
                 End Sub,
                 Sub(f)
                     HostDriver.Find(Of TextBox)(f, "txtPatternName").Text = "Errors"

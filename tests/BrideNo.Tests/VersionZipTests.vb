@@ -15,22 +15,9 @@ Public Class VersionZipTests
         Return file
     End Function
 
-    ''' <summary>
-    ''' Clicks a button after the step returns, from the message loop as a user's click comes: the
-    ''' dialog it opens gets the next step, and what it throws goes to the add-in's error handler.
-    ''' </summary>
-    Private Shared Sub ClickLater(f As Form, buttonName As String)
-        Dim timer As New Timer With {.Interval = 1}
-        AddHandler timer.Tick, Sub()
-                                   timer.Dispose()
-                                   HostDriver.Click(f, buttonName)
-                               End Sub
-        timer.Start()
-    End Sub
-
     Private Shared Sub Import(f As Form, file As String)
         HostDriver.Find(Of TextBox)(f, "txtSrcFile").Text = file
-        ClickLater(f, "cmdExecuteImport")
+        HostDriver.ClickLater(f, "cmdExecuteImport")
     End Sub
 
     <Fact>
@@ -48,9 +35,9 @@ Public Class VersionZipTests
         Dim d As New HostDriver()
         Dim path = "", maker = "", makerAfterReset = ""
         d.Raise("SPS.COM.showVersionInfo",
-                Sub(f) ClickLater(f, "cmdCustImport"),
+                Sub(f) HostDriver.ClickLater(f, "cmdCustImport"),
                 Sub(f) Import(f, file),
-                Sub(f) ClickLater(f, "cmdCustImport"),
+                Sub(f) HostDriver.ClickLater(f, "cmdCustImport"),
                 Sub(f)
                     path = HostDriver.Find(Of TextBox)(f, "txtSrcFile").Text
                     maker = HostDriver.Find(Of TextBox)(f, "txtFileMaker").Text
@@ -71,7 +58,7 @@ Public Class VersionZipTests
         Dim d As New HostDriver()
         Dim shownDate = ""
         d.Raise("SPS.COM.showVersionInfo",
-                Sub(f) ClickLater(f, "cmdCustImport"),
+                Sub(f) HostDriver.ClickLater(f, "cmdCustImport"),
                 Sub(f)
                     HostDriver.Find(Of TextBox)(f, "txtSrcFile").Text = " "
                     HostDriver.Click(f, "cmdExecuteImport")
@@ -93,7 +80,7 @@ Public Class VersionZipTests
         d.Run.Data("System").Rows.Add("TEST_FOLDER", "/tmp/test")
         Dim location = "", importOn = True
         d.Raise("SPS.COM.showVersionInfo",
-                Sub(f) ClickLater(f, "cmdCustImport"),
+                Sub(f) HostDriver.ClickLater(f, "cmdCustImport"),
                 Sub(f)
                     location = HostDriver.Find(Of TextBox)(f, "txtLocation").Text
                     importOn = HostDriver.Find(Of Button)(f, "cmdExecuteImport").Enabled
@@ -112,7 +99,7 @@ Public Class VersionZipTests
         d.Raise("SPS.COM.showVersionInfo",
                 Sub(f)
                     forms.Add(f)
-                    ClickLater(f, "cmdCustImport")
+                    HostDriver.ClickLater(f, "cmdCustImport")
                 End Sub,
                 Sub(f)
                     forms.Add(f)
