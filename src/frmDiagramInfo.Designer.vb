@@ -75,7 +75,7 @@ Partial Class frmDiagramInfo
 		Me.Controls.Add(Me.grpDiagramInfo)
 		Me.Controls.Add(Me.uctProcessInfo)
 		Me.Name = "frmDiagramInfo"
-		Me.Text = "%PRODUCT_NAME% - %SHAPETYPE_NAME%"
+		Me.Text = "%PRODUCT_NAME% - 文書情報"
 		Me.Controls.SetChildIndex(Me.uctProcessInfo, 0)
 		Me.Controls.SetChildIndex(Me.grpDiagramInfo, 0)
 		Me.grpDiagramInfo.ResumeLayout(False)

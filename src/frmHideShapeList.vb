@@ -26,6 +26,9 @@ Public Class frmHideShapeList
             Me.dgvcChecked.DataPropertyName = clsList.HideShape.Column.CHECKED
             Me.dgvcShapeNameLst.DataPropertyName = clsList.HideShape.Column.SHAPENAME
         End With
+        Me.dgvcShapeNameLst.HeaderText = FLX_Parameter.Localize.getValue("1002")
+        Me.cmdOk.Text = FLX_Parameter.Localize.getValue("1100")
+        Me.cmdCancel.Text = FLX_Parameter.Localize.getValue("1101")
         Dim strTargetShapeIds() As String = Split(FLX_Parameter.System.getValue(TargetSettingCode), FLX_Parameter.F_DELIM_STRINGS)
         Dim dt As DataTable = clsList.HideShape.getDataTableFromShapeInfo(clsDataTable2ADORecordset.reverse(FLX_Parameter.getShapes4List), strTargetShapeIds)
         Dim strCheckedShapeIds() As String = Split(FLX_Parameter.getCustomDataValue(CustomDataName), FLX_Parameter.F_DELIM_STRINGS)

@@ -105,7 +105,7 @@ Partial Public Class HostParameter
     ''' the user agrees. Returns the full path, or "" when refused.
     ''' </summary>
     Public Function checkOutputReportPath(outputPath As String) As String
-        Dim folder = Path.GetDirectoryName(outputPath)
+        Dim folder = If(String.IsNullOrWhiteSpace(outputPath), "", Path.GetDirectoryName(outputPath))
         If Path.GetFileNameWithoutExtension(outputPath) = "" OrElse folder = "" OrElse Not Directory.Exists(folder) Then
             Message.dspMessage("3101", {outputPath})
             Return ""

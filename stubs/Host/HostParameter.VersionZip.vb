@@ -48,12 +48,13 @@ Partial Public Class HostParameter
     ''' <summary>
     ''' Reads a customisation file: a first line "[BrideNo customisation]", then name=value lines;
     ''' Creator, CreateDate and Comment (one line each, repeated Comment lines are joined) describe
-    ''' it, the others are settings. Any other file is rejected.
+    ''' it, the others are settings. Any other file is refused with message 0215 and gives Nothing.
     ''' </summary>
     Public Function getTargetDistributionInfo(filepath As String) As HostDistributionInfo
         Dim lines = IO.File.ReadAllLines(filepath)
         If lines.Length = 0 OrElse lines(0).Trim <> "[BrideNo customisation]" Then
-            Throw New ArgumentException("Not a customisation file: " & filepath)
+            Message.dspMessage("0215", {filepath})
+            Return Nothing
         End If
         Dim info As New HostDistributionInfo
         Dim comments As New List(Of String)

@@ -29,7 +29,7 @@ Public Class InputFormsTests
     Public Sub DiagramFormSavesTheDiagramsItems()
         Dim title As String = Nothing
         Dim changes = EditAndSave("Flow A", "txtDiagramID", "D010", "ddlDiagramType", "Activity map", title).Run.Changes()
-        Assert.Equal("BrideNo - Diagram", title)
+        Assert.Equal("BrideNo - 文書情報", title)
         Assert.Contains("Flow A bp_DiagramID: D001 -> D010", changes)
         Assert.Contains("Flow A bp_DiagramType: 1 -> 2", changes)
         Assert.Contains("Flow A/Process1 bp_trFlow1: D001 -> D010", changes)

@@ -53,14 +53,18 @@ Public Class VersionZipTests
     End Sub
 
     <Fact>
-    Public Sub AnEmptyPathIsRefusedAndAnOlderFileIsImportedOnlyAfterItsInfoIsConfirmed()
+    Public Sub AnEmptyPathAndAPlainFileAreRefusedAndAnOlderFileIsImportedOnlyAfterItsInfoIsConfirmed()
         Dim file = CustomisationFile("2026-01-01")
+        Dim plain = Path.Combine(TempDir(), "notes.txt")
+        IO.File.WriteAllText(plain, "just notes")
         Dim d As New HostDriver()
         Dim shownDate = ""
         d.Raise("SPS.COM.showVersionInfo",
                 Sub(f) HostDriver.ClickLater(f, "cmdCustImport"),
                 Sub(f)
                     HostDriver.Find(Of TextBox)(f, "txtSrcFile").Text = " "
+                    HostDriver.Click(f, "cmdExecuteImport")
+                    HostDriver.Find(Of TextBox)(f, "txtSrcFile").Text = plain
                     HostDriver.Click(f, "cmdExecuteImport")
                     Import(f, file)
                 End Sub,
@@ -69,7 +73,7 @@ Public Class VersionZipTests
                     HostDriver.Click(f, "cmdExecuteImport")
                 End Sub)
         Assert.Null(d.Run.FLX_Parameter.ErrorInfo)
-        Assert.Equal({"0212: Choose the customisation file to import."}, d.Run.FLX_Parameter.Message.Shown)
+        Assert.Equal({"0212: Choose the customisation file to import.", "0215: " & plain & " is not a customisation file."}, d.Run.FLX_Parameter.Message.Shown)
         Assert.Equal("2026-01-01", shownDate)
         Assert.Equal("BPR report", d.Run.FLX_Parameter.System.getValue("REPORT_TITLE"))
     End Sub
@@ -89,11 +93,10 @@ Public Class VersionZipTests
         Assert.False(importOn)
     End Sub
 
-    ''' <summary>Job 24: the host rejects a file that is not a customisation file.</summary>
+    ''' <summary>Job 24: a customisation file whose date is no date fails in frmCustImport's date check.</summary>
     <Fact>
     Public Sub AnErrorInAJobComesBackInErrorInfoAndTheDialogsAreDisposed()
-        Dim notCustomisation = Path.Combine(TempDir(), "notes.txt")
-        IO.File.WriteAllText(notCustomisation, "just notes")
+        Dim badDate = CustomisationFile("someday")
         Dim d As New HostDriver()
         Dim forms As New List(Of Form)
         d.Raise("SPS.COM.showVersionInfo",
@@ -103,13 +106,13 @@ Public Class VersionZipTests
                 End Sub,
                 Sub(f)
                     forms.Add(f)
-                    Import(f, notCustomisation)
+                    Import(f, badDate)
                 End Sub)
         ' Mono leaves a quit message behind the dialogs closed by the error handler; take it here so
         ' that the next test's dialog does not end at once.
         Application.DoEvents()
         Assert.Equal("-20000", d.Run.FLX_Parameter.ErrorInfo.Number)
-        Assert.StartsWith("Not a customisation file: " & notCustomisation, d.Run.FLX_Parameter.ErrorInfo.Description)
+        Assert.Contains("someday", d.Run.FLX_Parameter.ErrorInfo.Description)
         Assert.All(forms, Sub(f) Assert.True(f.IsDisposed))
         Assert.Empty(d.Run.FLX_Parameter.Handed)
     End Sub
