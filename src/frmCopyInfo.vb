@@ -56,6 +56,8 @@ Public Class frmCopyInfo : Inherits BrideNo.cmpFormBase
         '複写不可の場合、使用不可処理を行う
         '-------------------------------------
         dgvCopyItem.ReadOnly = FLX_Parameter.getIsLocked
+        ' The designer's ReadOnly on the tick column holds under Mono, so it follows the lock too.
+        dgvcChecked.ReadOnly = FLX_Parameter.getIsLocked
         dgvcItemName.ReadOnly = True
         ' Set after the grid-wide flag so name and value cells stay read-only even when the grid
         ' is unlocked.

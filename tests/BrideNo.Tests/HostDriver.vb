@@ -79,4 +79,17 @@ Public Class HostDriver
     Public Shared Sub Click(form As Control, buttonName As String)
         Find(Of Button)(form, buttonName).PerformClick()
     End Sub
+
+    ''' <summary>
+    ''' A left click in the middle of a grid cell, through the grid's own mouse handling, in the
+    ''' order Windows Forms raises it (the release raises MouseClick before MouseUp).
+    ''' </summary>
+    Public Shared Sub ClickCell(cell As DataGridViewCell)
+        Dim grid = cell.DataGridView
+        Dim box = grid.GetCellDisplayRectangle(cell.ColumnIndex, cell.RowIndex, False)
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, box.X + box.Width \ 2, box.Y + box.Height \ 2, 0)
+        For Each handler In {"OnMouseDown", "OnMouseClick", "OnMouseUp"}
+            GetType(Control).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {e})
+        Next
+    End Sub
 End Class

@@ -215,19 +215,23 @@ Public Class InputFormsTests
     <Fact>
     Public Sub TheCopyDialogCopiesTheActivitysValues()
         Dim d As New HostDriver("target=Incident1")
-        Dim listed As String = Nothing, landed As String = Nothing
+        Dim listed As String = Nothing
         d.Raise("SPS.COM.showInputForm",
                 Sub(f) HostDriver.ClickLater(f, "cmdCopyProp"),
                 Sub(f)
                     Dim grid = HostDriver.Find(Of DataGridView)(f, "dgvCopyItem")
                     Dim rows = grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CType(r.DataBoundItem, DataRowView)).ToList()
                     listed = String.Join(",", rows.Select(Function(r) r("COPYITEMNAME") & "=" & r("COPYITEMVALUE")))
-                    rows(1)("CHECKED") = True
+                    HostDriver.ClickCell(grid.Rows(0).Cells(0))
+                    HostDriver.ClickCell(grid.Rows(1).Cells(0))
+                    ' A click on OK takes the focus first, which commits the last tick.
+                    HostDriver.Find(Of Button)(f, "cmdOk").Focus()
                     HostDriver.Click(f, "cmdOk")
-                    landed = Text(Application.OpenForms(0), "txtDicItem1").Text
-                End Sub)
+                End Sub,
+                Sub(f) HostDriver.Click(f, "cmdOk"))
         Assert.Equal("Content=Receive the order,Cause=Customer call,Effect=,Measure=", listed)
-        Assert.Equal("Customer call", landed)
+        Assert.Contains("Flow A/Incident1 bp_ShapeDetail: Order lost -> Receive the order", d.Run.Changes())
+        Assert.Contains("Flow A/Incident1 bp_Cause = Customer call", d.Run.Changes())
     End Sub
 
     <Fact>
