@@ -71,11 +71,12 @@ Public Class frmEmphasisLine
 
     '/// <summary>一覧セル編集状態変更イベント</summary>
     Private Sub dgvEmphasisLine_CurrentCellDirtyStateChanged(sender As Object, e As EventArgs) _
-       Handles dgvEmphasisLine.CurrentCellDirtyStateChanged
+       Handles dgvEmphasisLine.CurrentCellDirtyStateChanged, dgvEmphasisLine.CellContentClick
         ' The check edit is committed here so that CellValueChanged fires on the click itself, not
-        ' when the cell is left.
+        ' when the cell is left. Mono raises no dirty state for a check box: its click (or Space)
+        ' comes in as CellContentClick, with the edited tick differing from the value.
         If dgvEmphasisLine.CurrentCellAddress.X = dgvcEmphasisLineCheck.Index _
-            AndAlso dgvEmphasisLine.IsCurrentCellDirty Then
+            AndAlso (dgvEmphasisLine.IsCurrentCellDirty OrElse dgvEmphasisLine.CurrentCell.EditedFormattedValue <> dgvEmphasisLine.CurrentCell.Value) Then
             'ラインチェックの場合
             If dgvEmphasisLine.CurrentCell.Value = False Then
                 'チェックONの場合
@@ -87,6 +88,8 @@ Public Class frmEmphasisLine
                 If (intNextCheckOrder - 1 + 1) > intMaxCheckCount Then
                     '選択可能数オーバーの場合
                     dgvEmphasisLine.CancelEdit()
+                    ' Mono's CancelEdit keeps showing the cancelled tick; this drops it.
+                    DirectCast(dgvEmphasisLine.CurrentCell, DataGridViewCheckBoxCell).EditingCellValueChanged = False
                     FLX_Parameter.Message.dspMessage("HCP0005", {intMaxCheckCount.ToString()})
                     Exit Sub
                 End If
@@ -106,6 +109,9 @@ Public Class frmEmphasisLine
 
         'データバインドされているデータテーブルへ反映
         Dim dr As DataRowView = DirectCast(dgvEmphasisLine.Rows(e.RowIndex).DataBoundItem, DataRowView)
+        ' Mono raises this also for a value set again unchanged (Clear checks, leaving the cell): a
+        ' row whose order already matches its tick is left as it is.
+        If IsDBNull(dr.Row.Item("PatternLineCheckOrder ")) <> CBool(dgvEmphasisLine.Item(e.ColumnIndex, e.RowIndex).Value) Then Exit Sub
         ' A tick takes the next free order; an untick clears it and moves every higher order down
         ' by one. This keeps the ticked orders running 1..n with no gaps. For example, with orders
         ' 1, 2 and 3, unticking 2 leaves 1 and 2.

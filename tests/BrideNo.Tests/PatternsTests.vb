@@ -104,33 +104,46 @@ Public Class PatternsTests
         Assert.Equal("Label1=2,Process1=2", List(d, "EMPHASISSHAPES"))
     End Sub
 
+    ''' <summary>The stand-in's maximum (System HCP0004) is 2: a third tick is refused, each time.</summary>
     <Fact>
-    Public Sub EmphasisEmphasisesTheCheckedPatternsShapes()
+    Public Sub EmphasisEmphasisesTheCheckedPatternsShapesUpToTheMaximum()
         Dim d As New HostDriver()
+        d.Run.FLX_Parameter.editDisplayOrder(d.Run.FLX_Parameter.editPattern("P3"), 3)
+        d.Run.FLX_Parameter.editPatternColor("3", 255)
+        Dim ticks As String = Nothing
         d.Raise("SPS.COM.showPatternLineEmphasis",
                 Sub(f)
-                    Grid(f, "dgvEmphasisLine").Rows(0).Cells("dgvcEmphasisLineCheck").Value = True
+                    Dim g = Grid(f, "dgvEmphasisLine")
+                    For Each i In {1, 0, 2, 2}
+                        HostDriver.ClickCell(g.Rows(i).Cells("dgvcEmphasisLineCheck"))
+                    Next
+                    ticks = String.Join(",", g.Rows.Cast(Of DataGridViewRow).Select(Function(r) $"{r.Cells("dgvcEmphasisLineCheck").EditedFormattedValue} {r.Cells("dgvcEmphasisLineCheckOrder").Value}"))
                     HostDriver.Find(Of CheckBox)(f, "chkPatternDisplay").Checked = True
                     HostDriver.Click(f, "cmdOk")
                 End Sub)
-        Assert.Equal("1", d.Run.FLX_Parameter.getCurrentEmphasisPatternID())
-        Assert.Equal("Activity1=1,Activity2=1", List(d, "EMPHASISSHAPES"))
+        Assert.Equal({"HCP0005: Up to 2 patterns can be emphasised.", "HCP0005: Up to 2 patterns can be emphasised."}, d.Run.FLX_Parameter.Message.Shown)
+        Assert.Equal("True 2,True 1,False ", ticks)
+        Assert.Equal("2;1", d.Run.FLX_Parameter.getCurrentEmphasisPatternID())
+        Assert.Equal("Incident1=2,Activity1=1,Activity2=1", List(d, "EMPHASISSHAPES"))
         Assert.True(d.Run.FLX_Parameter.getPatternDisplay())
     End Sub
 
     <Fact>
     Public Sub EmphasisShowsTheSavedChecksInOrderAndInitClearsThem()
         Dim d As New HostDriver()
+        d.Run.FLX_Parameter.editDisplayOrder(d.Run.FLX_Parameter.editPattern("P3"), 3)
+        d.Run.FLX_Parameter.editPatternColor("3", 255)
         d.Run.FLX_Parameter.emphasisPatternShape("2;1")
         Dim orders As String = Nothing
         d.Raise("SPS.COM.showPatternLineEmphasis",
                 Sub(f)
                     Dim g = Grid(f, "dgvEmphasisLine")
-                    orders = String.Join(",", g.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("dgvcEmphasisLineCheckOrder").Value)))
+                    orders = String.Join(",", g.Rows.Cast(Of DataGridViewRow).Select(Function(r) $"{r.Cells("dgvcEmphasisLineCheckOrder").Value}"))
                     HostDriver.Click(f, "cmdInit")
                     HostDriver.Click(f, "cmdOk")
                 End Sub)
-        Assert.Equal("2,1", orders)
+        Assert.Null(d.Run.FLX_Parameter.ErrorInfo)
+        Assert.Equal("2,1,", orders)
         Assert.Equal("", d.Run.FLX_Parameter.getCurrentEmphasisPatternID())
         Assert.Equal("", List(d, "EMPHASISSHAPES"))
     End Sub
