@@ -46,8 +46,7 @@ Partial Class uctPatternDDL
         '
         'uctPatternDDL
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Inherit
         Me.Controls.Add(Me.ddlPattern)
         Me.Controls.Add(Me.lblPattern)
         Me.Name = "uctPatternDDL"

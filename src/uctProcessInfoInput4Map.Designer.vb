@@ -165,8 +165,7 @@ Partial Class uctProcessInfoInput4Map
         '
         'uctProcessInfoInput4Map
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Inherit
         Me.Controls.Add(Me.grpProcessInfo)
         Me.Name = "uctProcessInfoInput4Map"
         Me.Size = New System.Drawing.Size(809, 144)

@@ -63,6 +63,17 @@ Public Class HostDriver
         Return CType(found(0), T)
     End Function
 
+    ''' <summary>Whether the control lies wholly inside each of its containers, up to its form.</summary>
+    Public Shared Function Shown(c As Control) As Boolean
+        Dim r = c.Parent.RectangleToScreen(c.Bounds)
+        Dim p = c.Parent
+        While p IsNot Nothing
+            If Not p.RectangleToScreen(p.ClientRectangle).Contains(r) Then Return False
+            p = p.Parent
+        End While
+        Return True
+    End Function
+
     ''' <summary>
     ''' Clicks a button once the current step has returned, for buttons that open a dialog. A timer,
     ''' not BeginInvoke: under Mono BeginInvoke swallows an exception that the click throws.

@@ -109,6 +109,23 @@ Public Class InputFormsTests
         Assert.Contains("Flow A/Line1 bp_Frequency = Weekly", changes)
     End Sub
 
+    <Fact>
+    Public Sub ActivityMapFormShowsTheProcessBoxesAboveTheTabsAndSavesThem()
+        Dim d As New HostDriver("target=Line1")
+        d.Raise("SPS.COM.showInputForm", Sub(f)
+                                              Dim tab = HostDriver.Find(Of TabControl)(f, "tabItem")
+                                              For Each box In {Text(f, "txtProcessItemID"), Text(f, "txtProcessItemName")}
+                                                  Assert.True(HostDriver.Shown(box), box.Name)
+                                                  Assert.True(box.RectangleToScreen(box.ClientRectangle).Bottom < tab.RectangleToScreen(tab.ClientRectangle).Top, box.Name)
+                                              Next
+                                              Text(f, "txtProcessItemID").Text = "T07"
+                                              Text(f, "txtProcessItemName").Text = "Packing"
+                                              HostDriver.Click(f, "cmdOk")
+                                          End Sub)
+        Assert.Contains("Flow A/Line1 bp_ProcessID2 = T07", d.Run.Changes())
+        Assert.Contains("Flow A/Line1 bp_ProcessName2 = Packing", d.Run.Changes())
+    End Sub
+
     ''' <summary>Opens the target's form, runs the step on it and presses OK; the form's visibility after OK.</summary>
     Private Shared Function PressOk(d As HostDriver, edit As Action(Of Form)) As Boolean
         Dim open As Boolean

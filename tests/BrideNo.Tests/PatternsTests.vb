@@ -156,6 +156,7 @@ Public Class PatternsTests
         Dim d As New HostDriver("target=Process1")
         d.Raise("SPS.COM.showPatternLineBatch",
                 Sub(f)
+                    Assert.True(HostDriver.Shown(HostDriver.Find(Of ComboBox)(f, "ddlPattern")))
                     HostDriver.Find(Of ComboBox)(f, "ddlPattern").SelectedValue = "2"
                     HostDriver.Click(f, "cmdOk")
                 End Sub)
