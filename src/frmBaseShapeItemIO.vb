@@ -163,11 +163,13 @@ Public Class frmBaseShapeItemIO
         End If
 
         ' Resetting to -1 makes the move to index 0 raise Selected, so tabItem_Selected sets the
-        ' overlay's visibility.
+        ' overlay's visibility. Every page is hidden first: setFormData made the item pages
+        ' visible, and Mono's TabControl hides only the page it leaves.
         Me.tabItem.SelectedIndex = -1
         If Me.tabItem.TabCount > 0 Then
             For Each t As TabPage In Me.tabItem.TabPages
                 t.BackColor = Me.BackColor
+                t.Hide()
             Next
             Me.tabItem.SelectedIndex = 0
         End If

@@ -53,7 +53,9 @@ Public Class InputFormsTests
                 Sub(f)
                     Dim grid = HostDriver.Find(Of DataGridView)(f, "dgvAttachList")
                     listed = String.Join(",", grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("dgvcAttachShapeNo").Value) & " " & CStr(r.Cells("dgvcAttachShapeName").Value)))
-                    HostDriver.Find(Of TabControl)(f, "tabItem").SelectedTab = CType(grid.Parent, TabPage)
+                    Dim tab = HostDriver.Find(Of TabControl)(f, "tabItem")
+                    tab.SelectedTab = CType(grid.Parent, TabPage)
+                    Assert.Equal({grid.Parent}, tab.TabPages.Cast(Of Control).Where(Function(p) p.Visible))
                     grid.CurrentCell = grid.Rows(1).Cells(0)
                     HostDriver.ClickLater(f, "cmdDetail")
                 End Sub,
@@ -81,6 +83,7 @@ Public Class InputFormsTests
         d.Raise("SPS.COM.showInputForm", Sub(f)
                                               Dim grid = HostDriver.Find(Of DataGridView)(f, "dgvRiskList")
                                               listed = String.Join(",", grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(" ", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))))
+                                              HostDriver.Find(Of TabControl)(f, "tabItem").SelectedTab = CType(grid.Parent, TabPage)
                                               Choose(f, "ddlDiagram", "D002  Map B")
                                               Choose(f, "ddlTargetRisk", "I0002" & vbTab & "Incident2")
                                               HostDriver.Click(f, "cmdAddRisk")
@@ -252,7 +255,10 @@ Public Class InputFormsTests
         Dim d As New HostDriver("target=Incident1")
         Dim listed As String = Nothing, opened As String = Nothing
         d.Raise("SPS.COM.showInputForm",
-                Sub(f) HostDriver.ClickLater(f, "cmdControlList"),
+                Sub(f)
+                    HostDriver.Find(Of TabControl)(f, "tabItem").SelectedTab = HostDriver.Find(Of TabPage)(f, "pagRisk")
+                    HostDriver.ClickLater(f, "cmdControlList")
+                End Sub,
                 Sub(f)
                     Dim grid = HostDriver.Find(Of DataGridView)(f, "dgvTargetSourceList")
                     listed = String.Join(",", grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value & " / " & r.Cells(1).Value))
