@@ -53,7 +53,9 @@ Public Class InputFormsTests
                 Sub(f)
                     Dim grid = HostDriver.Find(Of DataGridView)(f, "dgvAttachList")
                     listed = String.Join(",", grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("dgvcAttachShapeNo").Value) & " " & CStr(r.Cells("dgvcAttachShapeName").Value)))
-                    HostDriver.Find(Of TabControl)(f, "tabItem").SelectedTab = CType(grid.Parent, TabPage)
+                    Dim tab = HostDriver.Find(Of TabControl)(f, "tabItem")
+                    tab.SelectedTab = CType(grid.Parent, TabPage)
+                    Assert.Equal({grid.Parent}, tab.TabPages.Cast(Of Control).Where(Function(p) p.Visible))
                     grid.CurrentCell = grid.Rows(1).Cells(0)
                     HostDriver.ClickLater(f, "cmdDetail")
                 End Sub,
@@ -81,6 +83,7 @@ Public Class InputFormsTests
         d.Raise("SPS.COM.showInputForm", Sub(f)
                                               Dim grid = HostDriver.Find(Of DataGridView)(f, "dgvRiskList")
                                               listed = String.Join(",", grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(" ", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))))
+                                              HostDriver.Find(Of TabControl)(f, "tabItem").SelectedTab = CType(grid.Parent, TabPage)
                                               Choose(f, "ddlDiagram", "D002  Map B")
                                               Choose(f, "ddlTargetRisk", "I0002" & vbTab & "Incident2")
                                               HostDriver.Click(f, "cmdAddRisk")
@@ -107,6 +110,23 @@ Public Class InputFormsTests
         Assert.Equal("BrideNo - Activity map", title)
         Assert.Contains("Flow A/Line1 bp_ShapeName: Line1 -> Order map", changes)
         Assert.Contains("Flow A/Line1 bp_Frequency = Weekly", changes)
+    End Sub
+
+    <Fact>
+    Public Sub ActivityMapFormShowsTheProcessBoxesAboveTheTabsAndSavesThem()
+        Dim d As New HostDriver("target=Line1")
+        d.Raise("SPS.COM.showInputForm", Sub(f)
+                                              Dim tab = HostDriver.Find(Of TabControl)(f, "tabItem")
+                                              For Each box In {Text(f, "txtProcessItemID"), Text(f, "txtProcessItemName")}
+                                                  Assert.True(HostDriver.Shown(box), box.Name)
+                                                  Assert.True(box.RectangleToScreen(box.ClientRectangle).Bottom < tab.RectangleToScreen(tab.ClientRectangle).Top, box.Name)
+                                              Next
+                                              Text(f, "txtProcessItemID").Text = "T07"
+                                              Text(f, "txtProcessItemName").Text = "Packing"
+                                              HostDriver.Click(f, "cmdOk")
+                                          End Sub)
+        Assert.Contains("Flow A/Line1 bp_ProcessID2 = T07", d.Run.Changes())
+        Assert.Contains("Flow A/Line1 bp_ProcessName2 = Packing", d.Run.Changes())
     End Sub
 
     ''' <summary>Opens the target's form, runs the step on it and presses OK; the form's visibility after OK.</summary>
@@ -239,7 +259,10 @@ Public Class InputFormsTests
         Dim d As New HostDriver("target=Incident1")
         Dim listed As String = Nothing, opened As String = Nothing
         d.Raise("SPS.COM.showInputForm",
-                Sub(f) HostDriver.ClickLater(f, "cmdControlList"),
+                Sub(f)
+                    HostDriver.Find(Of TabControl)(f, "tabItem").SelectedTab = HostDriver.Find(Of TabPage)(f, "pagRisk")
+                    HostDriver.ClickLater(f, "cmdControlList")
+                End Sub,
                 Sub(f)
                     Dim grid = HostDriver.Find(Of DataGridView)(f, "dgvTargetSourceList")
                     listed = String.Join(",", grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value & " / " & r.Cells(1).Value))
