@@ -103,19 +103,13 @@ Public Class InputFormsTests
                      changes.Where(Function(c) Not c.Contains(" = ")))
     End Sub
 
+    ''' <summary>The process ID and name boxes lie inside the dialog, above the tabs.</summary>
     <Fact>
-    Public Sub ActivityMapFormSavesTheLinesItems()
-        Dim title As String = Nothing
-        Dim changes = EditAndSave("Line1", "txtMapName", "Order map", "ddlTextOrCombo1", "Weekly", title).Run.Changes()
-        Assert.Equal("BrideNo - Activity map", title)
-        Assert.Contains("Flow A/Line1 bp_ShapeName: Line1 -> Order map", changes)
-        Assert.Contains("Flow A/Line1 bp_Frequency = Weekly", changes)
-    End Sub
-
-    <Fact>
-    Public Sub ActivityMapFormShowsTheProcessBoxesAboveTheTabsAndSavesThem()
+    Public Sub ActivityMapFormSavesTheLinesItemsAndProcessInfo()
         Dim d As New HostDriver("target=Line1")
+        Dim title As String = Nothing
         d.Raise("SPS.COM.showInputForm", Sub(f)
+                                              title = f.Text
                                               Dim tab = HostDriver.Find(Of TabControl)(f, "tabItem")
                                               For Each box In {Text(f, "txtProcessItemID"), Text(f, "txtProcessItemName")}
                                                   Assert.True(HostDriver.Shown(box), box.Name)
@@ -123,10 +117,16 @@ Public Class InputFormsTests
                                               Next
                                               Text(f, "txtProcessItemID").Text = "T07"
                                               Text(f, "txtProcessItemName").Text = "Packing"
+                                              Text(f, "txtMapName").Text = "Order map"
+                                              Choose(f, "ddlTextOrCombo1", "Weekly")
                                               HostDriver.Click(f, "cmdOk")
                                           End Sub)
-        Assert.Contains("Flow A/Line1 bp_ProcessID2 = T07", d.Run.Changes())
-        Assert.Contains("Flow A/Line1 bp_ProcessName2 = Packing", d.Run.Changes())
+        Dim changes = d.Run.Changes()
+        Assert.Equal("BrideNo - Activity map", title)
+        Assert.Contains("Flow A/Line1 bp_ShapeName: Line1 -> Order map", changes)
+        Assert.Contains("Flow A/Line1 bp_Frequency = Weekly", changes)
+        Assert.Contains("Flow A/Line1 bp_ProcessID2 = T07", changes)
+        Assert.Contains("Flow A/Line1 bp_ProcessName2 = Packing", changes)
     End Sub
 
     ''' <summary>Opens the target's form, runs the step on it and presses OK; the form's visibility after OK.</summary>
