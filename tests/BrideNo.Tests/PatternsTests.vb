@@ -104,12 +104,18 @@ Public Class PatternsTests
         Assert.Equal("Label1=2,Process1=2", List(d, "EMPHASISSHAPES"))
     End Sub
 
-    ''' <summary>The stand-in's maximum (System HCP0004) is 2: a third tick is refused, each time.</summary>
-    <Fact>
-    Public Sub EmphasisEmphasisesTheCheckedPatternsShapesUpToTheMaximum()
+    ''' <summary>A run whose diagram has a third pattern, P3, with its display order and colour.</summary>
+    Private Shared Function WithThirdPattern() As HostDriver
         Dim d As New HostDriver()
         d.Run.FLX_Parameter.editDisplayOrder(d.Run.FLX_Parameter.editPattern("P3"), 3)
         d.Run.FLX_Parameter.editPatternColor("3", 255)
+        Return d
+    End Function
+
+    ''' <summary>The stand-in's maximum (System HCP0004) is 2: a third tick is refused, each time.</summary>
+    <Fact>
+    Public Sub EmphasisEmphasisesTheCheckedPatternsShapesUpToTheMaximum()
+        Dim d = WithThirdPattern()
         Dim ticks As String = Nothing
         d.Raise("SPS.COM.showPatternLineEmphasis",
                 Sub(f)
@@ -130,9 +136,7 @@ Public Class PatternsTests
 
     <Fact>
     Public Sub EmphasisShowsTheSavedChecksInOrderAndInitClearsThem()
-        Dim d As New HostDriver()
-        d.Run.FLX_Parameter.editDisplayOrder(d.Run.FLX_Parameter.editPattern("P3"), 3)
-        d.Run.FLX_Parameter.editPatternColor("3", 255)
+        Dim d = WithThirdPattern()
         d.Run.FLX_Parameter.emphasisPatternShape("2;1")
         Dim orders As String = Nothing
         d.Raise("SPS.COM.showPatternLineEmphasis",
