@@ -125,6 +125,8 @@ Partial Public Class clsList
                 Dim objColor As System.Drawing.Color = System.Drawing.ColorTranslator.FromWin32(CType(CType(p_dgvPattern.Rows(p_eaCellFormatting.RowIndex).DataBoundItem, DataRowView).Row("PatternColor"), Integer))
                 p_dgvPattern.Rows(p_eaCellFormatting.RowIndex).Cells(p_dgvcColorView.Name).Style.BackColor = objColor
                 p_dgvPattern.Rows(p_eaCellFormatting.RowIndex).Cells(p_dgvcColorView.Name).Style.SelectionBackColor = objColor
+                p_eaCellFormatting.CellStyle.BackColor = objColor
+                p_eaCellFormatting.CellStyle.SelectionBackColor = objColor
             End If
         End Sub
 

@@ -46,8 +46,7 @@ Partial Class uctDiagramDDL
         '
         'uctDiagramDDL
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Inherit
         Me.Controls.Add(Me.ddlDiagram)
         Me.Controls.Add(Me.lblDiagram)
         Me.Name = "uctDiagramDDL"

@@ -65,8 +65,7 @@ Partial Class uctItemAndItemListDDL
         '
         'uctItemAndItemListDDL
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Inherit
         Me.Controls.Add(Me.ddlItemList)
         Me.Controls.Add(Me.lblItemList)
         Me.Controls.Add(Me.ddlItem)

@@ -46,8 +46,7 @@ Partial Class uctShapeDDL
         '
         'uctShapeDDL
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Inherit
         Me.Controls.Add(Me.ddlShape)
         Me.Controls.Add(Me.lblShape)
         Me.Name = "uctShapeDDL"

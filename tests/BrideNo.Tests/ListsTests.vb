@@ -65,6 +65,7 @@ Public Class ListsTests
         Dim all As String = Nothing, activities As String = Nothing
         Dim opened = OpenFromList(d, "SPS.COM.showShapeList", "dgvShapeList", 1,
                                   Sub(f, g)
+                                      Assert.True(HostDriver.Shown(HostDriver.Find(Of ComboBox)(f, "ddlItemList")))
                                       all = Shown(g, "SHAPENAME")
                                       Choose(HostDriver.Find(Of ComboBox)(f, "ddlShape"), "Activity")
                                       activities = Shown(g, "SHAPENAME")
