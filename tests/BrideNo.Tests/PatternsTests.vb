@@ -16,7 +16,6 @@ Public Class PatternsTests
         grid.CurrentCell = grid.Rows(index).Cells(1)
     End Sub
 
-    ''' <summary>Clicks once the step has returned (the dialog it opens is modal).</summary>
     <Fact>
     Public Sub PatternMainteAddsMovesAndDeletesPatterns()
         Dim d As New HostDriver()
