@@ -103,8 +103,10 @@ Public Class clsDataTable2ADORecordset
                     dtbRst.Columns.Add(field.Name, GetType(Boolean))
                 ElseIf (fieldType = adVarChar) OrElse (fieldType = adVarWChar) Then
                     dtbRst.Columns.Add(field.Name, GetType(String))
-                ElseIf (fieldType = adInteger) OrElse (fieldType = adDouble) Then
+                ElseIf fieldType = adInteger Then
                     dtbRst.Columns.Add(field.Name, GetType(Int64))
+                ElseIf fieldType = adDouble Then
+                    dtbRst.Columns.Add(field.Name, GetType(Double))
                 End If
             Next
             ' RecordCount may be -1 when the cursor cannot count; this check treats that as

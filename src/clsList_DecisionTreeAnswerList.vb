@@ -30,7 +30,7 @@ Partial Public Class clsList
 
                 ' The answer digit sits in p_strQuestionOrderID two places past the length of the
                 ' row's QuestionOrderID. For example, row ID "12" reads position 4. "1" shows the
-                ' Yes text and "2" shows the No text.
+                ' Yes text, "2" shows the No text and anything else, or none, shows no answer.
                 Dim strYesNo As String = Mid(p_strQuestionOrderID, CType(Len(rowData("QuestionOrderID")) + 2, Integer), 1)
 
                 Select Case strYesNo
@@ -38,6 +38,8 @@ Partial Public Class clsList
                         strAns = p_strDispYes
                     Case "2"
                         strAns = p_strDispNo
+                    Case Else
+                        strAns = ""
                 End Select
 
                 ' QuestionOrderNo numbers the rows 1, 2, 3 in table order.

@@ -93,8 +93,8 @@ Public Class clsZipCtrl
             Directory.CreateDirectory(DirPath)
         End If
 
-        ' エントリに格納されいているファイルを解凍
-        p_objArcEntry.ExtractToFile(strExtractPath, p_blOverWrite)
+        ' エントリに格納されいているファイルを解凍 (a folder entry, with no name, only makes its folder)
+        If p_objArcEntry.Name <> "" Then p_objArcEntry.ExtractToFile(strExtractPath, p_blOverWrite)
     End Sub
 
     ''' <summary>

@@ -162,13 +162,13 @@ Public Class cmpHeaderSpanDataGridView4List
     '
     ' @return <&void />
     Private Sub dgv_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles Me.Paint
-        ' Without columns there is nothing to draw.
-        If Me.ColumnCount = 0 Then
+        ' Without columns or header rows there is nothing to draw.
+        If Me.ColumnCount = 0 OrElse Me.ColumnHeaderRowCount = 0 Then
             Exit Sub
         End If
         Dim lineWidth As Integer = 1
 
-        ' Height of one header row. ColumnHeaderRowCount must be at least 1. CInt rounds, so
+        ' Height of one header row. ColumnHeaderRowCount is at least 1 here. CInt rounds, so
         ' 70 / 3 gives 23.
         Dim rowHeaderHeight As Integer = CInt(Me.ColumnHeadersHeight / Me.ColumnHeaderRowCount)
         Dim rowIndex As Integer
@@ -258,10 +258,10 @@ Public Class cmpHeaderSpanDataGridView4List
 
                 ' rectの高さとY座標を求める
                 Dim rowSpan As Integer = Me.HeaderSpans(i).RowSpan
-                ' A RowSpan larger than the header row count is cut to it: 5 in a 3-row header
-                ' becomes 3.
-                If rowSpan > Me.ColumnHeaderRowCount Then
-                    rowSpan = Me.ColumnHeaderRowCount
+                ' A RowSpan larger than the header rows from its RowIndex down is cut to them: 5
+                ' from row 0 of a 3-row header becomes 3, and 3 from row 1 becomes 2.
+                If rowSpan > Me.ColumnHeaderRowCount - Me.HeaderSpans(i).RowIndex Then
+                    rowSpan = Me.ColumnHeaderRowCount - Me.HeaderSpans(i).RowIndex
                 End If
                 Dim rect_bottom As Integer = rect.Bottom
                 Select Case Me.BorderStyle

@@ -386,10 +386,10 @@ Public Class frmBaseShapeItemIO
                                 retDR("RISK_DISP") = retDR("RISK_NO") & vbTab & retDR("RISK_INFO")
                                 noStr = CStr(FLX_Parameter.getTargetCustomDataValue(diaObj, "bp_ShapeNumber"))
                                 ' Only the first character is tested. Numbers starting with a
-                                ' digit sort numerically, so "12" sorts after "9". All other
-                                ' numbers sort as 0, ahead of them.
+                                ' digit sort by their leading digits, so "12" sorts after "9" and
+                                ' "1a" sorts as 1. All other numbers sort as 0, ahead of them.
                                 If Char.IsNumber(CChar(noStr)) Then
-                                    retDR("RISK_NO_SORT") = CInt(noStr)
+                                    retDR("RISK_NO_SORT") = CInt(New String(noStr.TakeWhile(AddressOf Char.IsNumber).ToArray()))
                                 Else
                                     retDR("RISK_NO_SORT") = 0
                                 End If

@@ -14,8 +14,7 @@ Public Class frmExtendTextBox : Inherits BrideNo.cmpFormBase
     Private Sub cmdOk_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdOk.Click
         'コントロールへの転送を行う
         ParentTextBox.Text = txtExtendText.Text
-        ' Closing through Cancel makes DialogResult Cancel even after the text is written back.
-        cmdCancel.PerformClick()
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     ''' <summary>

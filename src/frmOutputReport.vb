@@ -504,8 +504,8 @@ Public Class frmOutputReport
                 Dim sipatternName As String = ""
                 Dim patternPropList As IGrafx.PropertyList = Nothing
                 Dim propListResultsShape As IGrafx.PropertyList = FLX_Parameter.getPropListPatternNames(diagrambby_pattern)
-                ' PropertyList items are indexed from 1.
-                For i = 1 To propListResultsShape.Count
+                ' PropertyList items are indexed from 1. A diagram without the list has no patterns.
+                For i = 1 To If(propListResultsShape Is Nothing, 0, propListResultsShape.Count)
                     If propListResultsShape.Item(i).Value = PatternData("PatternName") Then
                         '対象のシェープテーブル取得
                         Dim dtMaluti As DataTable = clsDataTable2ADORecordset.reverse(FLX_Parameter.getShapeListRec4PatternLine(diagrambby_pattern))

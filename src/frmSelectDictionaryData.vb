@@ -39,11 +39,10 @@ Public Class frmSelectDictionaryData
             '表示列からアイテム属性を持つ列を除く
             Call clsFormControl.removeItemByItemAttribute(dtDictionaryData, dtItemRec)
             '辞書データListを作成
-            If dtDictionaryData.Rows.Count > 0 Then
-                ' DictionaryId has no grid column of its own. It stays in the table so
-                ' setSelectDictionaryID can read it from the selected row.
-                dtDictionaryItemData.Columns.Add("DictionaryId", GetType(Integer))
-            End If
+            ' DictionaryId has no grid column of its own. It stays in the table so
+            ' setSelectDictionaryID can read it from the selected row. getDictionaryDataTable
+            ' writes it even when every item is left out.
+            dtDictionaryItemData.Columns.Add("DictionaryId", GetType(Integer))
 
             For Each drItemRec As DataRow In dtDictionaryData.Rows
                 addColumn2DataTableAndGridView(dtDictionaryItemData, drItemRec)

@@ -41,14 +41,15 @@ Public Class frmShapeLinkList
             ' ShowDialog blocks until the detail form closes, and only then is this list shown
             ' again.
             frmSL.ShowDialog()
+            frmSL.Dispose()
             MyBase.Show()
         End If
     End Sub
 
     Private Sub dgvShapeLinkList_RowEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvShapeLinkList.RowEnter
         ' This runs on every row change, so moving the selection also moves the focus in the
-        ' diagram.
-        FLX_Parameter.setFocusiGrafxObject(clsList.getShapeFromList(Me.dgvShapeLinkList, -1))
+        ' diagram. The entered row is not yet the current one, so its index is passed.
+        FLX_Parameter.setFocusiGrafxObject(clsList.getShapeFromList(Me.dgvShapeLinkList, e.RowIndex))
     End Sub
 
     Private Sub dgvShapeLinkList_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvShapeLinkList.CellDoubleClick

@@ -22,8 +22,10 @@ Friend Module mdlCommon
         '       *            ENT-20040218-xxxx:アプリケーションレベルのエラーハンドラを実装します。*
         '       ************************************************************************************
         UnExpectedException = Nothing
-        ' These handlers are added on every call and are never removed here.
+        ' Each handler is removed before it is added, so repeated calls attach it only once.
+        RemoveHandler Application.ThreadException, AddressOf Application_ThreadException
         AddHandler Application.ThreadException, AddressOf Application_ThreadException
+        RemoveHandler Thread.GetDomain().UnhandledException, AddressOf Application_UnhandledException
         AddHandler Thread.GetDomain().UnhandledException, AddressOf Application_UnhandledException
         ' This blocks until the dialog closes. Errors on the UI thread during that time go to
         ' Application_ThreadException, which records them in UnExpectedException.

@@ -571,17 +571,17 @@ Public Class uctExtendItemInput
     End Function
 
     ''' <summary>
-    ''' The first cross-matrix record supplies the X and Y item ids. The result is the Value of the
-    ''' record whose X_Value and Y_Value exactly equal the current values of those items, or an
-    ''' empty string if no record matches. Callers must make sure the record table has at least one
-    ''' row.
+    ''' The first cross-matrix record supplies the shape and the X and Y item ids. The result is
+    ''' the Value of the record whose X_Value and Y_Value exactly equal the current values of those
+    ''' items, or an empty string if no record matches. Callers must make sure the record table has
+    ''' at least one row.
     ''' </summary>
     Private Function getCrossMatrixValueByInput(ByVal p_drCrossMatirxItem As DataRow, ByVal p_dtExtItem As DataTable) As String
         Dim strResult = ""
         Dim dtCrossMatrixRec = TryCast(CrossMatrixDataTableMap.Item(p_drCrossMatirxItem("Id").ToString()), DataTable)
         If Not dtCrossMatrixRec Is Nothing Then
-            Dim drXItems() As DataRow = p_dtExtItem.Select("Id=" & dtCrossMatrixRec.Rows(0).Item("X_ItemId"))
-            Dim drYItems() As DataRow = p_dtExtItem.Select("Id=" & dtCrossMatrixRec.Rows(0).Item("Y_ItemId"))
+            Dim drXItems() As DataRow = p_dtExtItem.Select("ShapeId=" & dtCrossMatrixRec.Rows(0).Item("ShapeId") & " AND " & "Id" & "=" & dtCrossMatrixRec.Rows(0).Item("X_ItemId"))
+            Dim drYItems() As DataRow = p_dtExtItem.Select("ShapeId=" & dtCrossMatrixRec.Rows(0).Item("ShapeId") & " AND " & "Id" & "=" & dtCrossMatrixRec.Rows(0).Item("Y_ItemId"))
             If (drXItems.Length > 0 AndAlso drYItems.Length > 0) Then
                 ' Current values are escaped because they are embedded in quoted filter literals.
                 ' A multi-value check item is compared as its whole joined string.

@@ -69,7 +69,8 @@ Public Class uctProcessInfoInput
     End Sub
     Private Sub activeProcessInfoInputItem(p_objCell As DataGridViewCell)
 
-        If p_objCell.RowIndex >= 0 Then
+        ' An empty grid has no current cell.
+        If p_objCell IsNot Nothing AndAlso p_objCell.RowIndex >= 0 Then
             Select Case p_objCell.ColumnIndex
                 Case dgvcProcessItemIDLst.Index
                     ParentInputForm.ActiveControl = txtProcessItemID
@@ -89,18 +90,19 @@ Public Class uctProcessInfoInput
 
             Dim objDR As DataRow = dgvProcessInfo.Rows(e.RowIndex).DataBoundItem.Row
 
-            txtProcessItemID.Text = objDR(dgvcProcessItemIDLst.DataPropertyName)
-            txtProcessItemName.Text = objDR(dgvcProcessItemNameLst.DataPropertyName)
+            ' A row without a child of a type holds DBNull there, which shows as an empty box.
+            txtProcessItemID.Text = objDR(dgvcProcessItemIDLst.DataPropertyName).ToString
+            txtProcessItemName.Text = objDR(dgvcProcessItemNameLst.DataPropertyName).ToString
 
-            ' Length, lock and input mode are set only when a child of this type exists, so
+            ' Length, lock and input mode are set only when this row has a child of this type, so
             ' otherwise the text box keeps its previous settings.
-            If (objDR.Table.Columns.Contains("CustomDataName" & 16) = True) Then
+            If (objDR.Table.Columns.Contains("CustomDataName" & 16) = True) AndAlso Not IsDBNull(objDR("CustomDataName" & 16)) Then
                 txtProcessItemID.Text = objDR(dgvcProcessItemIDLst.DataPropertyName)
                 txtProcessItemID.MaxLength = objDR("Length" & 16)
                 clsFormControl.setControlAttribute(txtProcessItemID, objDR("Attribute" & 16), ParentInputForm.FLX_Parameter.getIsLocked(), False)
                 clsFormControl.setIMEModeFromCheckType(txtProcessItemID, objDR("InputCondition" & 16))
             End If
-            If (objDR.Table.Columns.Contains("CustomDataName" & 17) = True) Then
+            If (objDR.Table.Columns.Contains("CustomDataName" & 17) = True) AndAlso Not IsDBNull(objDR("CustomDataName" & 17)) Then
                 txtProcessItemName.Text = objDR(dgvcProcessItemNameLst.DataPropertyName)
                 txtProcessItemName.MaxLength = objDR("Length" & 17)
                 clsFormControl.setControlAttribute(txtProcessItemName, objDR("Attribute" & 17), ParentInputForm.FLX_Parameter.getIsLocked(), False)

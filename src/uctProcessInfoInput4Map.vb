@@ -89,9 +89,9 @@ Public Class uctProcessInfoInput4Map
     ''' <param name="p_objCell">選択されているセル</param>
     Private Sub activeProcessInfoInputItem(ByVal p_objCell As DataGridViewCell)
 
-        ' Header cells have RowIndex -1. The class column has no editor, so only the ID and name
-        ' columns move focus.
-        If p_objCell.RowIndex >= 0 Then
+        ' Header cells have RowIndex -1, and an empty grid has no current cell. The class column has
+        ' no editor, so only the ID and name columns move focus.
+        If p_objCell IsNot Nothing AndAlso p_objCell.RowIndex >= 0 Then
             Select Case p_objCell.ColumnIndex
                 Case dgvcProcessItemIDLst.Index
                     Me.ParentInputForm.ActiveControl = Me.txtProcessItemID
@@ -131,10 +131,10 @@ Public Class uctProcessInfoInput4Map
             Dim strColNameID As String = dgvcProcessItemIDLst.DataPropertyName
             Dim strColNameName As String = dgvcProcessItemNameLst.DataPropertyName
             ' These assignments raise TextChanged. The flag set above keeps them from writing the
-            ' loaded values back into the row.
-            txtProcessItemID.Text = drProcessInfo.Item(strColNameID)
-            txtProcessItemName.Text = drProcessInfo.Item(strColNameName)
-            If drProcessInfo.Table.Columns.Contains("CustomDataName" & 16) Then
+            ' loaded values back into the row. A row without a child of a type holds DBNull there.
+            txtProcessItemID.Text = drProcessInfo.Item(strColNameID).ToString
+            txtProcessItemName.Text = drProcessInfo.Item(strColNameName).ToString
+            If drProcessInfo.Table.Columns.Contains("CustomDataName" & 16) AndAlso Not IsDBNull(drProcessInfo.Item("CustomDataName" & 16)) Then
                 txtProcessItemID.Text = drProcessInfo.Item(strColNameID)
                 txtProcessItemID.MaxLength = drProcessInfo.Item("Length" & 16)
                 clsFormControl.setControlAttribute(txtProcessItemID,
@@ -143,7 +143,7 @@ Public Class uctProcessInfoInput4Map
                 clsFormControl.setIMEModeFromCheckType(txtProcessItemID,
                                                        drProcessInfo.Item("InputCondition" & 16))
             End If
-            If drProcessInfo.Table.Columns.Contains("CustomDataName" & 17) Then
+            If drProcessInfo.Table.Columns.Contains("CustomDataName" & 17) AndAlso Not IsDBNull(drProcessInfo.Item("CustomDataName" & 17)) Then
                 txtProcessItemName.Text = drProcessInfo.Item(strColNameName)
                 txtProcessItemName.MaxLength = drProcessInfo.Item("Length" & 17)
                 clsFormControl.setControlAttribute(txtProcessItemName,

@@ -79,6 +79,8 @@ Public Class InputFormsTests
     <Fact>
     Public Sub AControlsTargetRisksAreListedAndARiskOfAnotherDiagramIsAdded()
         Dim d As New HostDriver("target=Process1")
+        ' A shape number that starts with a digit but holds other characters.
+        d.Run.App.Documents(1).Diagrams(2).Find(2).CustomData("bp_ShapeNumber") = "2b"
         Dim listed As String = Nothing
         d.Raise("SPS.COM.showInputForm", Sub(f)
                                               Dim grid = HostDriver.Find(Of DataGridView)(f, "dgvRiskList")
@@ -127,6 +129,37 @@ Public Class InputFormsTests
         Assert.Contains("Flow A/Line1 bp_Frequency = Weekly", changes)
         Assert.Contains("Flow A/Line1 bp_ProcessID2 = T07", changes)
         Assert.Contains("Flow A/Line1 bp_ProcessName2 = Packing", changes)
+    End Sub
+
+    ''' <summary>A driver for the target whose host has no items that pass the filter.</summary>
+    Private Shared Function WithoutItems(target As String, filter As String) As HostDriver
+        Dim d As New HostDriver("target=" & target)
+        For Each r In d.Run.Data("Item").Select(filter)
+            d.Run.Data("Item").Rows.Remove(r)
+        Next
+        Return d
+    End Function
+
+    ''' <summary>
+    ''' The process lists of the diagram form and of the activity map form: a row with no ID item
+    ''' (Task, Id 9) is entered and its name saved; F2 on a list with no rows does nothing.
+    ''' </summary>
+    <Fact>
+    Public Sub AProcessRowWithoutAnIDItemTakesItsNameAndF2OnAnEmptyListDoesNothing()
+        Dim onKeyDown = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        For Each shape In {({"Flow A", "1", "Flow A"}), ({"Line1", "2", "Flow A/Line1"})}
+            Dim d = WithoutItems(shape(0), $"ShapeId = '{shape(1)}' AND Id = '9'")
+            Assert.False(PressOk(d, Sub(f)
+                                        Dim grid = HostDriver.Find(Of DataGridView)(f, "dgvProcessInfo")
+                                        grid.CurrentCell = grid.Rows(0).Cells("dgvcProcessItemNameLst")
+                                        grid.CurrentCell = grid.Rows(1).Cells("dgvcProcessItemNameLst")
+                                        Text(f, "txtProcessItemName").Text = "Shipping"
+                                    End Sub), shape(0))
+            Assert.Contains(shape(2) & " bp_ProcessName2 = Shipping", d.Run.Changes())
+            Dim empty = WithoutItems(shape(0), $"ShapeId = '{shape(1)}' AND Type IN ('15', '16', '17')")
+            empty.Raise("SPS.COM.showInputForm", Sub(f) onKeyDown.Invoke(HostDriver.Find(Of DataGridView)(f, "dgvProcessInfo"), {New KeyEventArgs(Keys.F2)}))
+            Assert.Null(empty.Run.FLX_Parameter.ErrorInfo)
+        Next
     End Sub
 
     ''' <summary>Opens the target's form, runs the step on it and presses OK; the form's visibility after OK.</summary>

@@ -117,7 +117,10 @@ Public Class VersionZipTests
         Assert.Empty(d.Run.FLX_Parameter.Handed)
     End Sub
 
-    ''' <summary>A zip made by the add-in's own clsZipCtrl.Compress from folders docs, forms and data, one file each.</summary>
+    ''' <summary>
+    ''' A zip made by the add-in's own clsZipCtrl.Compress from folders docs, forms and data, one file
+    ''' each, plus a folder entry docs/ as other zip tools write.
+    ''' </summary>
     Private Shared Function MakeZip() As String
         Dim source = TempDir(), zipDir = TempDir()
         For Each folder In {"docs", "forms", "data"}
@@ -126,6 +129,9 @@ Public Class VersionZipTests
         Next
         Dim zip As New BrideNo.clsZipCtrl With {.CompressPath = source, .ExtractPath = zipDir, .FileName = "pack.zip"}
         zip.Compress()
+        Using archive = IO.Compression.ZipFile.Open(Path.Combine(zipDir, "pack.zip"), IO.Compression.ZipArchiveMode.Update)
+            archive.CreateEntry("docs/")
+        End Using
         Return zipDir
     End Function
 
