@@ -97,9 +97,9 @@ Public Class clsFormControl
         Dim alFormObjs As New ArrayList
         Dim strHeadName As String = ""
         Dim alHeadeNames As New ArrayList
-        Dim atcTabPage As TabPage
+        Dim objTabPage As TabPage
         Dim objControls() As Control
-        Dim tabControls() As Control
+        Dim objFoundControls() As Control
 
         Dim dgvcColumn As DataGridViewColumn
 
@@ -147,16 +147,16 @@ Public Class clsFormControl
                 If Left(strHeadName, Len("pagExtItem")) = "pagExtItem" Then
                     '拡張アイテムのタブページの場合
                     'タブページコントロールの取得
-                    tabControls = p_objForm.Controls.Find("tabItem", True)
-                    If tabControls.Length > 0 Then
+                    objFoundControls = p_objForm.Controls.Find("tabItem", True)
+                    If objFoundControls.Length > 0 Then
                         'フォーム上にタブページが存在する場合
-                        Dim objTabControl As TabControl = TryCast(tabControls(0), TabControl)
+                        Dim objTabControl As TabControl = TryCast(objFoundControls(0), TabControl)
 
                         'タブページの追加
                         If objTabControl.TabPages.ContainsKey(strHeadName) = False Then
-                            atcTabPage = New cmpTabPage(objTabControl)
-                            atcTabPage.Name = strHeadName
-                            objTabControl.Controls.Add(atcTabPage)
+                            objTabPage = New cmpTabPage(objTabControl)
+                            objTabPage.Name = strHeadName
+                            objTabControl.Controls.Add(objTabPage)
                         End If
                     End If
                 End If
@@ -188,9 +188,9 @@ Public Class clsFormControl
                 Next
             Else
                 'フォームコントロールの取得
-                tabControls = p_objForm.Controls.Find(strHeadName, True)
-                If tabControls.Length > 0 Then
-                    alFormObjs.Add(tabControls(0))
+                objFoundControls = p_objForm.Controls.Find(strHeadName, True)
+                If objFoundControls.Length > 0 Then
+                    alFormObjs.Add(objFoundControls(0))
                 End If
             End If
         Next
@@ -254,8 +254,8 @@ Public Class clsFormControl
             objTabPage.Tag = p_drItem
             objTabPage.Text = CStr(p_drItem("DispName"))
         ElseIf TypeOf p_objFormControl Is cmpCheckedListBox Then
-            Dim objTabCheckedListBox As cmpCheckedListBox = CType(p_objFormControl, cmpCheckedListBox)
-            objTabCheckedListBox.Tag = p_drItem
+            Dim objCheckedListBox As cmpCheckedListBox = CType(p_objFormControl, cmpCheckedListBox)
+            objCheckedListBox.Tag = p_drItem
 
             setRelationControl(p_objFormControl, p_drItem)
         ElseIf TypeOf p_objFormControl Is cmpChecedListBoxRadio Then
@@ -324,24 +324,24 @@ Public Class clsFormControl
                     TryCast(p_objFormControl, ComboBox).ValueMember = "Id"
                     TryCast(p_objFormControl, ComboBox).DataSource = clsDataTable2ADORecordset.reverse(Me.InputForm.FLX_Parameter.getDiagramList)
                 Case clsFormControl.LISTBOX_TYPE.F_LISTTYPE_PROCESSLEVEL
-                    Dim triComboList As ComboBox
-                    Dim triBindingSource As BindingSource
-                    Dim dtAllItems As DataTable
+                    Dim objComboBox As ComboBox
+                    Dim objBindingSource As BindingSource
+                    Dim dtProcessInfoItems As DataTable
 
-                    triComboList = TryCast(p_objFormControl, ComboBox)
-                    triBindingSource = New BindingSource
+                    objComboBox = TryCast(p_objFormControl, ComboBox)
+                    objBindingSource = New BindingSource
 
                     'コントロールのデータソースの設定
-                    dtAllItems = clsDataTable2ADORecordset.reverse(InputForm.FLX_Parameter.getProcessInfoItems)
+                    dtProcessInfoItems = clsDataTable2ADORecordset.reverse(InputForm.FLX_Parameter.getProcessInfoItems)
 
                     ' Runs on the table before binding, since DisplayMember and ValueMember refer
                     ' to its columns.
-                    clsList.ProcessInfo.initSpecialColumn(dtAllItems)
+                    clsList.ProcessInfo.initSpecialColumn(dtProcessInfoItems)
 
-                    triComboList.DisplayMember = "DispName"
-                    triComboList.ValueMember = "ItemLevel"
-                    triBindingSource.DataSource = dtAllItems
-                    triComboList.DataSource = triBindingSource
+                    objComboBox.DisplayMember = "DispName"
+                    objComboBox.ValueMember = "ItemLevel"
+                    objBindingSource.DataSource = dtProcessInfoItems
+                    objComboBox.DataSource = objBindingSource
                 ' Options come from getItemListByID for this item's ShapeId and Id. Display and
                 ' value are both the "Value" column, so the saved custom data is the shown text.
                 Case clsFormControl.LISTBOX_TYPE.F_LISTTYPE_SHAPETYPE,
@@ -454,10 +454,7 @@ Public Class clsFormControl
             ElseIf TypeOf p_objFormControl Is cmpCheckedListBox Then
                 '複数選択可能なリスト（チェックボックス付きドロップダウン，チェックボックスリスト)の場合
                 Dim objCheckedListBox As CheckedListBox = CType(p_objFormControl, CheckedListBox)
-                Dim strValue4Disp As String
-
-                strValue4Disp = getValueFromCustomDataOrDictionary(Me.InputForm, CStr(p_drItem("CustomDataName")), "")
-                setCustomDataValue2CheckedListBox(objCheckedListBox, strValue4Disp)
+                setCustomDataValue2CheckedListBox(objCheckedListBox, getValueFromCustomDataOrDictionary(Me.InputForm, CStr(p_drItem("CustomDataName")), ""))
             End If
         End If
     End Sub
@@ -1286,13 +1283,13 @@ Public Class clsFormControl
     ''' </summary>
     Public Shared Sub selectComboBoxItem(ByVal p_objComboBox As ComboBox, ByVal p_objValue As Object)
         Dim intICount As Integer
-        Dim objRecordSet As DataRowView
+        Dim objDrv As DataRowView
 
         p_objComboBox.SelectedIndex = -1
         For intICount = 0 To p_objComboBox.Items.Count - 1
-            objRecordSet = TryCast(p_objComboBox.Items(intICount), DataRowView)
+            objDrv = TryCast(p_objComboBox.Items(intICount), DataRowView)
 
-            If objRecordSet IsNot Nothing AndAlso objRecordSet(p_objComboBox.ValueMember).ToString = p_objValue.ToString Then
+            If objDrv IsNot Nothing AndAlso objDrv(p_objComboBox.ValueMember).ToString = p_objValue.ToString Then
                 '機能：値が一致する場合は選択済みにする
                 p_objComboBox.SelectedIndex = intICount
                 Exit For
@@ -1346,14 +1343,14 @@ Public Class clsFormControl
 
     End Function
 
-    Public Shared Sub removeItemByItemAttribute(ByVal r_drItemTable As DataTable, ByVal p_dtAllItemTable As DataTable)
+    Public Shared Sub removeItemByItemAttribute(ByVal p_dtItemTable As DataTable, ByVal p_dtAllItemTable As DataTable)
         Dim intCount As Integer
 
         ' The loop runs backwards so removing a row does not skip the next one.
-        For intCount = r_drItemTable.Rows.Count - 1 To 0 Step -1
-            If isItemVisible(r_drItemTable.Rows(intCount), p_dtAllItemTable) = False Then
+        For intCount = p_dtItemTable.Rows.Count - 1 To 0 Step -1
+            If isItemVisible(p_dtItemTable.Rows(intCount), p_dtAllItemTable) = False Then
                 '対象アイテムが非表示の場合
-                r_drItemTable.Rows.Remove(r_drItemTable.Rows(intCount))
+                p_dtItemTable.Rows.Remove(p_dtItemTable.Rows(intCount))
             End If
         Next
     End Sub
