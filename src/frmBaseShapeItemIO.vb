@@ -102,7 +102,7 @@ Public Class frmBaseShapeItemIO
         End If
 
         If tabItem.TabPages.ContainsKey(Me.pagTargetRisk.Name) Then
-            clsFormControl.setDataGridViewSortMode(Me.dgvRiskList, 0)
+            clsFormControl.setDataGridViewSortMode(Me.dgvRiskList, DataGridViewColumnSortMode.NotSortable)
             Me.dgvRiskList.ReadOnly = True
             Me.dgvcDiagramIDLst.DataPropertyName = "DIAGRAM_ID"
             Me.dgvcRiskNoLst.DataPropertyName = "RISKNO"
@@ -140,11 +140,10 @@ Public Class frmBaseShapeItemIO
                 Me.txtProductVersion.Text = CStr(.getDocumentSaveInfo(.F_PROP_ITEM_DETAIL_VERSION_NO))
                 Me.txtDistFileInfo.Text = CStr(.getDocumentSaveInfo(.F_PROP_ITEM_DIST_CREATEDATE))
             End With
-            Dim p As TabPage = Me.pagNumber
             ' Removing and re-adding moves the tab to the end. The numbering tab therefore comes
             ' second to last and the attached incident tab comes last.
             Me.tabItem.TabPages.Remove(Me.pagNumber)
-            Me.tabItem.TabPages.Add(p)
+            Me.tabItem.TabPages.Add(Me.pagNumber)
         End If
 
 
@@ -153,9 +152,8 @@ Public Class frmBaseShapeItemIO
             Me.dgvcAttachShapeName.DataPropertyName = "SHAPETYPE_NAME"
             Me.dgvcAttachShapeDetail.DataPropertyName = "SHAPEDETAIL"
             clsList.AttachIncidentList.setList(Me, Me.dgvAttachList)
-            Dim p As TabPage = Me.pagAttachIncident
             Me.tabItem.TabPages.Remove(Me.pagAttachIncident)
-            Me.tabItem.TabPages.Add(p)
+            Me.tabItem.TabPages.Add(Me.pagAttachIncident)
             Me.dgvcAttachShapeNo.HeaderText = FLX_Parameter.Localize.getValue("1045")
             Me.dgvcAttachShapeName.HeaderText = FLX_Parameter.Localize.getValue("1043")
             Me.dgvcAttachShapeDetail.HeaderText = FLX_Parameter.Localize.getValue("1042")
@@ -482,7 +480,7 @@ Public Class frmBaseShapeItemIO
             Me.changeSelectDdlTargetRisk()
         End If
     End Sub
-    Private Sub cmdTargetSourceList_Click(sender As Object, e As EventArgs) Handles cmdControlList.Click
+    Private Sub cmdControlList_Click(sender As Object, e As EventArgs) Handles cmdControlList.Click
         Using frmTSL As New frmTargetSourceList
             frmTSL.FLX_Parameter = Me.FLX_Parameter
             frmTSL.ShowDialog()

@@ -41,7 +41,7 @@ Public Class uctExtendItemInput
 
             ' Styles are applied per grid row and so must be reapplied after every filter change.
             For Each row As DataGridViewRow In dgvItem.Rows
-                If clsFormControl.isIncludeInputType(row.DataBoundItem.Row("InputCondition"), CStr(1)) Then
+                If clsFormControl.isIncludeInputType(row.DataBoundItem.Row("InputCondition"), CStr(clsTableItem.InputType.TYPE_NECESSARY)) Then
                     ' 入力必須の場合、文字色を赤に設定。
                     row.Cells(dgvcExtItemName.Name).Style.ForeColor = Color.Red
                 End If
@@ -85,11 +85,10 @@ Public Class uctExtendItemInput
                         ctrlExtItemInput = RlstItemList
                     End If
                     Dim lstExtItem As CheckedListBox = TryCast(ctrlExtItemInput, CheckedListBox)
-                    Dim objItemList As Object = ParentInputForm.FLX_Parameter.getItemListByID(drRowItem.Item("ShapeId"), drRowItem.Item("Id"))
                     ' Binding rebuilds the list items, so the saved checks are restored only after
                     ' DataSource is set. The skip flag keeps the ItemCheck events raised meanwhile
                     ' from overwriting the row value.
-                    lstExtItem.DataSource = clsDataTable2ADORecordset.reverse(objItemList)
+                    lstExtItem.DataSource = clsDataTable2ADORecordset.reverse(ParentInputForm.FLX_Parameter.getItemListByID(drRowItem.Item("ShapeId"), drRowItem.Item("Id")))
                     lstExtItem.DisplayMember = "Value"
                     setCustomDataValue2CheckedListBox(lstExtItem, CStr(drRowItem.Item("CustomDataValue")))
                     clsFormControl.setControlAttribute(lstExtItem, drRowItem.Item("Attribute"), isLocked, False)
@@ -323,8 +322,7 @@ Public Class uctExtendItemInput
     Public Sub filterExtClassificationList(ByVal p_drItem As DataRow)
         Dim bsClassification = TryCast(dgvClassification.DataSource, BindingSource)
         If Not bsClassification Is Nothing Then
-            Dim exp As String = "ParentItemShapeId=" & p_drItem("ShapeId") & " AND " & "ParentItemId" & "=" & p_drItem("Id")
-            bsClassification.Filter = exp
+            bsClassification.Filter = "ParentItemShapeId=" & p_drItem("ShapeId") & " AND " & "ParentItemId" & "=" & p_drItem("Id")
         End If
     End Sub
 
@@ -364,16 +362,16 @@ Public Class uctExtendItemInput
     ''' checked.
     ''' </summary>
     Private Function getInputValueFromCheckedListBox(ByVal p_objCheckedListBox As CheckedListBox, ByVal p_objItemCheck As ItemCheckEventArgs) As String
-        Dim p_strValues As String = ""
+        Dim strValues As String = ""
         For idx = 0 To p_objCheckedListBox.Items.Count - 1 Step 1
             If IIf(idx = p_objItemCheck.Index, p_objItemCheck.NewValue, p_objCheckedListBox.GetItemCheckState(idx)) = CheckState.Checked Then
-                If p_strValues <> "" Then
-                    p_strValues = p_strValues & ParentInputForm.FLX_Parameter.F_DELIM_STRINGS
+                If strValues <> "" Then
+                    strValues = strValues & ParentInputForm.FLX_Parameter.F_DELIM_STRINGS
                 End If
-                p_strValues = p_strValues & TryCast(p_objCheckedListBox.Items(idx), DataRowView)("Value")
+                strValues = strValues & TryCast(p_objCheckedListBox.Items(idx), DataRowView)("Value")
             End If
         Next
-        Return p_strValues
+        Return strValues
     End Function
 
     ''' <summary>
@@ -407,7 +405,7 @@ Public Class uctExtendItemInput
     Private Function isExistsAutoCalcItem(p_dtExtItem As DataTable) As Boolean
         Dim result As Boolean
         ' Evaluated once in init. The flag gates every later auto-compute recalculation.
-        If p_dtExtItem.Select("Type" + "=" + CStr(101)).Length > 0 Then
+        If p_dtExtItem.Select("Type" + "=" + CStr(clsTableItem.ItemType.TYPE_EXT_AUTO_COMPUTE)).Length > 0 Then
             result = True
         Else
             result = False
@@ -439,7 +437,7 @@ Public Class uctExtendItemInput
     Private Function isExistsCrossMatrixItem(p_dtExtItem As DataTable) As Boolean
         Dim result As Boolean
         ' Evaluated once in init. The flag gates every later cross-matrix recalculation.
-        If p_dtExtItem.Select("Type" + "=" + CStr(102)).Length > 0 Then
+        If p_dtExtItem.Select("Type" + "=" + CStr(clsTableItem.ItemType.TYPE_EXT_CROSSMATRIX)).Length > 0 Then
             result = True
         Else
             result = False
@@ -553,8 +551,8 @@ Public Class uctExtendItemInput
             Dim TargetItems() As DataRow = p_dtExtItem.Select("CustomDataName" + "='" + Replace(Replace(strItem, "[", ""), "]", "") + "'")
             For Each drItem As DataRow In TargetItems
                 If dictTarget.ContainsKey(strItem) = False Then
-                    Dim result2 As String = drItem("CustomDataValue")
-                    dictTarget.Add(strItem, result2)
+                    Dim strValue As String = drItem("CustomDataValue")
+                    dictTarget.Add(strItem, strValue)
                 End If
             Next
             intStart = intEnd + 1
