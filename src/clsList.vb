@@ -79,14 +79,13 @@ Public Class clsList
                                   IGrafx3.Diagram)
                         intObjectID = CInt(objDrv("DIAGRAMOBJECT_ID"))
 
-                    ' This list uses positional column names "0", "1" and "2". They must match
-                    ' TargetSourceShape.Column.
+                    ' This list uses the positional column names of TargetSourceShape.Column.
                     Case LCase("dgvTargetSourceList")
 
                         '   TargetSource用のList
-                        intDocumentIndex = CInt(objDrv("0"))
-                        intDiagramIndex = CInt(objDrv("1"))
-                        intObjectID = CInt(objDrv("2"))
+                        intDocumentIndex = CInt(objDrv(TargetSourceShape.Column.F_COLUMN_TARGETCONTROL_DOCUMENT_INDEX))
+                        intDiagramIndex = CInt(objDrv(TargetSourceShape.Column.F_COLUMN_TARGETCONTROL_DIAGRAM_INDEX))
+                        intObjectID = CInt(objDrv(TargetSourceShape.Column.F_COLUMN_TARGETCONTROL_DIAGRAMOBJECT_ID))
 
                     Case LCase("dgvPatternLine")
 
@@ -281,8 +280,8 @@ Public Class clsList
 
                 Dim objDrv As DataRowView =
                     TryCast(p_dgvList.Rows.Item(intIndex).DataBoundItem, DataRowView)
-                Dim intDocumentIndex = CInt(objDrv("4"))
-                Dim intDiagramIndex = CInt(objDrv("5"))
+                Dim intDocumentIndex = CInt(objDrv(Column.DOCUMENT_INDEX))
+                Dim intDiagramIndex = CInt(objDrv(Column.DIAGRAM_INDEX))
 
                 ' A missing document or diagram leaves the result Nothing instead of raising an
                 ' error.

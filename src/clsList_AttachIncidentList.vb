@@ -24,8 +24,7 @@ Partial Public Class clsList
         ''' </summary>
         Public Shared Sub setList(ByVal p_frmActivity As cmpFormBase, ByVal p_dgvList As cmpDataGridView4List)
 
-            Dim objDtShapeInfo As DataTable = clsDataTable2ADORecordset.reverse(p_frmActivity.FLX_Parameter.getAttachIncidentList())
-            p_dgvList.DataSource = getBindingSource(objDtShapeInfo)
+            p_dgvList.DataSource = getBindingSource(clsDataTable2ADORecordset.reverse(p_frmActivity.FLX_Parameter.getAttachIncidentList()))
 
         End Sub
 #End Region

@@ -31,7 +31,7 @@ Partial Public Class clsList
                 ' The answer digit sits in p_strQuestionOrderID two places past the length of the
                 ' row's QuestionOrderID. For example, row ID "12" reads position 4. "1" shows the
                 ' Yes text, "2" shows the No text and anything else, or none, shows no answer.
-                Dim strYesNo As String = Mid(p_strQuestionOrderID, CType(Len(rowData("QuestionOrderID")) + 2, Integer), 1)
+                Dim strYesNo As String = Mid(p_strQuestionOrderID, Len(rowData("QuestionOrderID")) + 2, 1)
 
                 Select Case strYesNo
                     Case "1"

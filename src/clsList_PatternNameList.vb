@@ -16,7 +16,7 @@ Partial Public Class clsList
         ''' are keyed by diagram ID. The colour dictionary maps a pattern ID to colour text.
         ''' </summary>
         Public Shared Sub setListData(ByVal p_objPatternList As Object,
-                                  ByVal p_colPatternPropList As Hashtable,
+                                  ByVal p_htPatternPropList As Hashtable,
                                   ByVal p_htPatternDisplayOrderPropList As Hashtable,
                                   Optional ByVal p_strTopData As String = Nothing,
                                   Optional ByVal p_htPatternColorDict As Hashtable = Nothing) 'PatternName, PatternColor
@@ -25,10 +25,9 @@ Partial Public Class clsList
 
             Dim bdsPatternList As New BindingSource
             Dim dtPatternList As New DataTable
-            Dim colOrderList As New Collection
             Dim objPatternPropList As IGrafx.PropertyList
             Dim objDisplayOrderProp As IGrafx.PropertyList
-            Dim setpatternID As New System.Collections.Generic.HashSet(Of String)
+            Dim setPatternName As New System.Collections.Generic.HashSet(Of String)
 
 
             '   データの設定
@@ -53,27 +52,27 @@ Partial Public Class clsList
 
             '   表示順も作成
             Dim ALorderKey As New ArrayList
-            For Each key As Object In p_colPatternPropList.Keys
+            For Each key As Object In p_htPatternPropList.Keys
                 ALorderKey.Add(key)
             Next
             ' Diagram IDs are sorted so rows are added in the same order whatever the hashtable's
             ' ordering.
             ALorderKey.Sort()
-            For Each objKey As String In ALorderKey
+            For Each strDiagramID As String In ALorderKey
                 '   パターンプロパティリストの取得
-                objPatternPropList = TryCast(p_colPatternPropList(objKey), IGrafx.PropertyList)
+                objPatternPropList = TryCast(p_htPatternPropList(strDiagramID), IGrafx.PropertyList)
                 ' Every diagram key must also exist in the display-order hashtable, because that
                 ' list is read for each pattern.
-                objDisplayOrderProp = TryCast(p_htPatternDisplayOrderPropList(objKey), IGrafx.PropertyList)
+                objDisplayOrderProp = TryCast(p_htPatternDisplayOrderPropList(strDiagramID), IGrafx.PropertyList)
 
                 '   文字列化
                 For intIndex = 1 To objPatternPropList.Count
                     ' Duplicates are judged by pattern name, not pattern ID. A name already added
                     ' from an earlier diagram is skipped, so the first diagram in key order keeps
                     ' it.
-                    If (setpatternID.Contains(CType(objPatternPropList.Item(intIndex).Value, String)) = False) Then
+                    If (setPatternName.Contains(CType(objPatternPropList.Item(intIndex).Value, String)) = False) Then
                         Dim objNewRow As DataRow = dtPatternList.NewRow
-                        objNewRow.Item("DiagramID") = objKey
+                        objNewRow.Item("DiagramID") = strDiagramID
                         objNewRow.Item("PatternID") = objPatternPropList.Item(intIndex).Name
                         objNewRow.Item("PatternName") = objPatternPropList.Item(intIndex).Value
 
@@ -91,13 +90,13 @@ Partial Public Class clsList
                         If (p_htPatternColorDict IsNot Nothing) Then
                             ' Colour values are also text. They are parsed to the Win32 colour
                             ' integer that setCellFormatting converts.
-                            objNewRow.Item("PatternColor") = Integer.Parse(p_htPatternColorDict(objKey)(objPatternPropList.Item(intIndex).Name))
+                            objNewRow.Item("PatternColor") = Integer.Parse(p_htPatternColorDict(strDiagramID)(objPatternPropList.Item(intIndex).Name))
                         End If
 
                         dtPatternList.Rows.Add(objNewRow)
 
                         '   重複排除
-                        setpatternID.Add(CType(objPatternPropList.Item(intIndex).Value, String))
+                        setPatternName.Add(CType(objPatternPropList.Item(intIndex).Value, String))
                     End If
                 Next
             Next
@@ -178,7 +177,7 @@ Partial Public Class clsList
 
             Dim intDisplayOrder As Integer
             Dim intPtnIndex As Integer
-            Dim intCheckOrder As Integer
+            Dim intShiftedOrder As Integer
             Dim rowList As DataRow()
             Dim rowData As DataRow
 
@@ -196,11 +195,11 @@ Partial Public Class clsList
                               column.PatternDisplayOrder, intDisplayOrder))
                 If rowList.Length > 0 Then
                     For intPtnIndex = 0 To rowList.Length - 1
-                        rowData = CType(rowList(intPtnIndex), DataRow)
-                        intCheckOrder = CType(rowData(column.PatternDisplayOrder) + 1, Integer)
+                        rowData = rowList(intPtnIndex)
+                        intShiftedOrder = CType(rowData(column.PatternDisplayOrder) + 1, Integer)
                         ' The shift is written only through editDisplayOrder. The bound table
                         ' keeps its old values.
-                        p_FLX_Parameter.editDisplayOrder(rowData.Item(column.PatternID), intCheckOrder)
+                        p_FLX_Parameter.editDisplayOrder(rowData.Item(column.PatternID), intShiftedOrder)
                     Next
                 End If
             End If
@@ -222,14 +221,14 @@ Partial Public Class clsList
 
             ' MAX ignores nulls and returns DBNull when no row has an order, in which case the
             ' start index is used. Otherwise, a maximum of 5 gives 6.
-            Dim intLastDisplayOrder As Object =
+            Dim objMaxDisplayOrder As Object =
                 CType(CType(p_objPatternList.DataSource, BindingSource).DataSource, DataTable).Compute(String.Format("MAX([{0}])",
                                                     column.PatternDisplayOrder), String.Empty)
 
-            If intLastDisplayOrder Is DBNull.Value Then
+            If objMaxDisplayOrder Is DBNull.Value Then
                 intDisplayOrder = p_FLX_Parameter.F_PATTERN_DISPLAY_ORDER_START_INDEX
             Else
-                intDisplayOrder = CInt(intLastDisplayOrder) + 1
+                intDisplayOrder = CInt(objMaxDisplayOrder) + 1
             End If
 
             Return intDisplayOrder

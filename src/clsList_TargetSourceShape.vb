@@ -10,8 +10,8 @@ Partial Public Class clsList
 #Region "■ 列定数定義 ■"
 
         ''' <summary>
-        ''' Positional column names "0" to "4". getShapeFromList reads "0", "1" and "2" literally
-        ''' for dgvTargetSourceList, so any renumbering here must match there.
+        ''' Positional column names "0" to "4". getShapeFromList reads the first three for
+        ''' dgvTargetSourceList.
         ''' </summary>
         Public Class Column
 

@@ -92,7 +92,7 @@ Public Class frmEditPattern
     Private Sub cmdDel_Click(sender As Object, e As EventArgs) Handles cmdDel.Click
 
         Dim intSelectIndex As Integer
-        Dim intIndex As Integer
+        Dim intDisplayOrder As Integer
 
         '選択行を取得
         If clsFormControl.isSelectDetailRow(Me.dgvPattern, intSelectIndex) Then
@@ -116,24 +116,24 @@ Public Class frmEditPattern
                 Call Me.FLX_Parameter.deletePattern(drv.Item("PatternID"))
 
                 '現在のエンファシスパターンの表示状態を取得
-                Dim strCurrentPatternID As Object = Me.FLX_Parameter.getPatternDisplay()
+                Dim boolPatternDisplay As Object = Me.FLX_Parameter.getPatternDisplay()
 
                 '削除対象の現在のエンファシスパターンが表示状態だったら解除する
-                If strMessageID = "HCP0004" AndAlso strCurrentPatternID Then
+                If strMessageID = "HCP0004" AndAlso boolPatternDisplay Then
                     ' The emphasis is reset only when the deleted pattern was the current one and
                     ' it was being displayed.
-                    Call Me.FLX_Parameter.patternDisplay(Me.FLX_Parameter.getCurrentEmphasisPatternID, strCurrentPatternID)
+                    Call Me.FLX_Parameter.patternDisplay(Me.FLX_Parameter.getCurrentEmphasisPatternID, boolPatternDisplay)
                 End If
 
                 '表示順が大きい行の表示順をデクリメント
-                Dim decord() As DataRow
+                Dim rowsDecrement() As DataRow
                 ' Rows ordered after the deleted one close the gap. Deleting order 2 from 1..5
                 ' turns 3, 4 and 5 into 2, 3 and 4. The deleted row's own order is not greater
                 ' than itself, so it is never picked up.
-                decord = CType(CType(Me.dgvPattern.DataSource, BindingSource).DataSource, DataTable).Select(String.Format("[{0}] > {1}", "PatternDisplayOrder", drv.Item("PatternDisplayOrder")))
-                For Each displayorder As DataRow In decord
-                    intIndex = displayorder.Item("PatternDisplayOrder") - 1
-                    Call Me.FLX_Parameter.editDisplayOrder(displayorder.Item("PatternID"), intIndex)
+                rowsDecrement = CType(CType(Me.dgvPattern.DataSource, BindingSource).DataSource, DataTable).Select(String.Format("[{0}] > {1}", "PatternDisplayOrder", drv.Item("PatternDisplayOrder")))
+                For Each drPattern As DataRow In rowsDecrement
+                    intDisplayOrder = drPattern.Item("PatternDisplayOrder") - 1
+                    Call Me.FLX_Parameter.editDisplayOrder(drPattern.Item("PatternID"), intDisplayOrder)
                 Next
 
                 '残件数判断

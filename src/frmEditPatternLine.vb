@@ -116,8 +116,8 @@ Public Class frmEditPatternLine
 
             Dim dtPatternData As DataTable = TryCast(TryCast(Me.dgvPatternLine.DataSource, BindingSource).DataSource, DataTable)
 
-            Dim motherDiagramObjectListPatternID As String = CType(Me.uctPatternDDL.ddlPattern.SelectedValue, String)
-            Dim motherDiagramObjectListPropName As String = FLX_Parameter.getPatternDataPropName(motherDiagramObjectListPatternID)
+            Dim strPatternID As String = CType(Me.uctPatternDDL.ddlPattern.SelectedValue, String)
+            Dim motherDiagramObjectListPropName As String = FLX_Parameter.getPatternDataPropName(strPatternID)
 
             ' Patternのクリア
             Dim pl As IGrafx.PropertyList = FLX_Parameter.getPropList(motherDiagramObjectListPropName)
@@ -135,7 +135,7 @@ Public Class frmEditPatternLine
             Next
 
             ' Current EmphasisのPattern再設定
-            If FLX_Parameter.isCurrentEmphasisPattern(motherDiagramObjectListPatternID) Then
+            If FLX_Parameter.isCurrentEmphasisPattern(strPatternID) Then
                 FLX_Parameter.refreshEmphasisPatternShape()
             End If
 

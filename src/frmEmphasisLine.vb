@@ -85,7 +85,7 @@ Public Class frmEmphasisLine
                 ' This is the order the new tick would take. For example, with a maximum of 3 and
                 ' three rows ticked, the next order is 4, which is over the limit, so the tick is
                 ' cancelled.
-                If (intNextCheckOrder - 1 + 1) > intMaxCheckCount Then
+                If intNextCheckOrder > intMaxCheckCount Then
                     '選択可能数オーバーの場合
                     dgvEmphasisLine.CancelEdit()
                     ' Mono's CancelEdit keeps showing the cancelled tick; this drops it.
@@ -201,7 +201,7 @@ Public Class frmEmphasisLine
         Dim plPatternName As IGrafx.PropertyList = FLX_Parameter.getPropListPatternNames()
         ' Each table holds one entry keyed by the active diagram's ID, which is the form
         ' setListData takes.
-        Dim plPatternKinds As New Hashtable
+        Dim htPatternNames As New Hashtable
 
         'アクティブなダイアグラムを取得
         Dim diaData As Diagram = mdlCtrliGrafx.IGrafxApp.ActiveDiagram
@@ -210,29 +210,29 @@ Public Class frmEmphasisLine
         Dim plPatternOrders As IGrafx.PropertyList = FLX_Parameter.getPropListPatternDisplayOrders()
 
         Dim htPatternOrders As New Hashtable
-        Dim plPatternColors As New Hashtable
-        plPatternKinds.Add(FLX_Parameter.getTargetCustomDataValue(diaData, "bp_DiagramID"), _
+        Dim htPatternColors As New Hashtable
+        htPatternNames.Add(FLX_Parameter.getTargetCustomDataValue(diaData, "bp_DiagramID"), _
                            plPatternName)
         htPatternOrders.Add(FLX_Parameter.getTargetCustomDataValue(diaData, "bp_DiagramID"), _
                             plPatternOrders)
-        plPatternColors.Add(FLX_Parameter.getTargetCustomDataValue(diaData, "bp_DiagramID"), _
+        htPatternColors.Add(FLX_Parameter.getTargetCustomDataValue(diaData, "bp_DiagramID"), _
                             FLX_Parameter.getPatternColorDictionary())
 
         'データバインド（詳細情報リストは無し）
-        clsList.PatternNameList.setListData(dgvEmphasisLine, plPatternKinds, htPatternOrders, Nothing, plPatternColors)
+        clsList.PatternNameList.setListData(dgvEmphasisLine, htPatternNames, htPatternOrders, Nothing, htPatternColors)
 
         'チェックボックス情報取得
-        Dim tmpTable As DataTable = DirectCast(dgvEmphasisLine.DataSource, BindingSource).DataSource
+        Dim dtPatternList As DataTable = DirectCast(dgvEmphasisLine.DataSource, BindingSource).DataSource
 
         'チェックボックス追加
-        tmpTable.Columns.Add("PatternLineCheck", GetType(Boolean))
+        dtPatternList.Columns.Add("PatternLineCheck", GetType(Boolean))
         'チェック欄の表示順序用
-        tmpTable.Columns.Add("PatternLineCheckOrder ", GetType(Integer))
+        dtPatternList.Columns.Add("PatternLineCheckOrder ", GetType(Integer))
 
         'チェックボックス情報初期化
         Dim row As DataRow
         ' Every row starts unticked with no order. initCheck then ticks the saved patterns.
-        For Each row In tmpTable.Rows
+        For Each row In dtPatternList.Rows
             row("PatternLineCheck") = False
             row("PatternLineCheckOrder ") = DBNull.Value
         Next

@@ -31,19 +31,19 @@ Public Class frmInputPatternName
     End Sub
 
     Private Sub cmdOk_Click(sender As Object, e As EventArgs) Handles cmdOk.Click
-        Dim l_strPatternName As String
+        Dim l_strPatternID As String
 
         With ParentEditForm
             If .checkInput(txtPatternName.Text) Then
                 If .checkDuplicate(txtPatternName.Text, PatternID) Then
-                    ' The returned name, not the typed text, keys the colour and ordering calls.
-                    l_strPatternName = .FLX_Parameter.editPattern(txtPatternName.Text, PatternID)
-                    .FLX_Parameter.editPatternColor(l_strPatternName, ColorTranslator.ToWin32(picPatternColor.BackColor))
+                    ' The returned ID, not the typed text, keys the colour and ordering calls.
+                    l_strPatternID = .FLX_Parameter.editPattern(txtPatternName.Text, PatternID)
+                    .FLX_Parameter.editPatternColor(l_strPatternID, ColorTranslator.ToWin32(picPatternColor.BackColor))
                     ' An empty PatternID means a new pattern, and only new patterns get a display
                     ' position.
                     If PatternID = "" Then
                         'All List表示順最終移動を行う
-                        setDisplayOrder(l_strPatternName)
+                        setDisplayOrder(l_strPatternID)
 
                     End If
                     ' Closing goes through the Cancel button, so the caller gets
