@@ -181,7 +181,7 @@ Public Class cmpDataGridView4List
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub ExDataGrIDView_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub dgv_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
         ' Return is swallowed so it does not move the current cell to the next row.
         If e.KeyData = Keys.Return Then e.Handled = True
     End Sub
@@ -264,16 +264,11 @@ Public Class cmpDataGridView4List
     ''' </summary>
     Public Overridable Sub SetInitGrid()
         Try
-            Dim dtTable As New DataTable
             Me.Columns.Clear()
             Me.AllowUserToAddRows = False
             ' Row headers are shown again, although the constructor hides them.
             Me.RowHeadersVisible = True
             Me.AllowUserToResizeRows = False
-
-            Me.ColName = Me.ColName
-            Me.ColHeader = Me.ColHeader
-            Me.ColDataType = Me.ColDataType
 
             GetBaseDataTable()
 
@@ -286,7 +281,7 @@ Public Class cmpDataGridView4List
 
             For index As Int32 = 0 To Me._dtTable.Columns.Count - 1
                 Me.Columns.Item(index).HeaderText = Me.ColHeader(index)
-                Me.Columns(index).Width = CInt(Me.ColLength(index))
+                Me.Columns(index).Width = Me.ColLength(index)
                 Me.Columns.Item(index).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
                 Me.Columns(index).SortMode = DataGridViewColumnSortMode.NotSortable
                 Me.Columns(index).Resizable = DataGridViewTriState.True
@@ -306,9 +301,6 @@ Public Class cmpDataGridView4List
                     CType(Columns(index), DataGridViewTextBoxColumn).MaxInputLength = Me.ColMaxlength(index)
 
                 End If
-            Next
-
-            For index2 As Int32 = 0 To Me.Columns.Count - 1
             Next
 
         Catch ex As Exception

@@ -125,7 +125,7 @@ Public Class cmpHeaderSpanDataGridView4List
     End Sub
 #End Region
 
-#Region "繧､繝吶Φ繝医ワ繝ｳ繝峨Λ繝ｼ"
+#Region "イベントハンドラー"
     ''
     ' ColumnHeaderRowCount変更時
     '
@@ -170,7 +170,7 @@ Public Class cmpHeaderSpanDataGridView4List
 
         ' Height of one header row. ColumnHeaderRowCount is at least 1 here. CInt rounds, so
         ' 70 / 3 gives 23.
-        Dim rowHeaderHeight As Integer = CInt(Me.ColumnHeadersHeight / Me.ColumnHeaderRowCount)
+        Dim headerRowHeight As Integer = CInt(Me.ColumnHeadersHeight / Me.ColumnHeaderRowCount)
         Dim rowIndex As Integer
         Dim columnIndex As Integer
         ' 結合されていない列ヘッダーの作成
@@ -186,14 +186,14 @@ Public Class cmpHeaderSpanDataGridView4List
                     ' Fixed3D. Row 1 of 23-pixel rows under FixedSingle starts at 24.
                     Select Case Me.BorderStyle
                         Case Windows.Forms.BorderStyle.None
-                            rect.Y = rowHeaderHeight * rowIndex
+                            rect.Y = headerRowHeight * rowIndex
                         Case Windows.Forms.BorderStyle.FixedSingle
-                            rect.Y = rowHeaderHeight * rowIndex + lineWidth
+                            rect.Y = headerRowHeight * rowIndex + lineWidth
                         Case Windows.Forms.BorderStyle.Fixed3D
-                            rect.Y = rowHeaderHeight * rowIndex + lineWidth * 2
+                            rect.Y = headerRowHeight * rowIndex + lineWidth * 2
                     End Select
                     rect.X = rect.X - lineWidth
-                    rect.Height = rowHeaderHeight
+                    rect.Height = headerRowHeight
                     If rowIndex = Me.ColumnHeaderRowCount - 1 Then
                         ' The last row runs down to the cell bottom and absorbs the rounding
                         ' loss. With bottom 70, rows of 23 and BorderStyle None, Y is 46 and
@@ -266,14 +266,14 @@ Public Class cmpHeaderSpanDataGridView4List
                 Dim rect_bottom As Integer = rect.Bottom
                 Select Case Me.BorderStyle
                     Case Windows.Forms.BorderStyle.None
-                        rect.Y = rowHeaderHeight * Me.HeaderSpans(i).RowIndex
+                        rect.Y = headerRowHeight * Me.HeaderSpans(i).RowIndex
                     Case Windows.Forms.BorderStyle.FixedSingle
-                        rect.Y = rowHeaderHeight * Me.HeaderSpans(i).RowIndex + lineWidth
+                        rect.Y = headerRowHeight * Me.HeaderSpans(i).RowIndex + lineWidth
                     Case Windows.Forms.BorderStyle.Fixed3D
-                        rect.Y = rowHeaderHeight * Me.HeaderSpans(i).RowIndex + lineWidth * 2
+                        rect.Y = headerRowHeight * Me.HeaderSpans(i).RowIndex + lineWidth * 2
                 End Select
                 rect.X = rect.X - lineWidth
-                rect.Height = rowHeaderHeight * rowSpan
+                rect.Height = headerRowHeight * rowSpan
                 ' A span ending on the bottom row stretches to the cell bottom, like the last
                 ' plain row. RowIndex 1 with RowSpan 2 in a 3-row header qualifies.
                 If Me.HeaderSpans(i).RowIndex + rowSpan = Me.ColumnHeaderRowCount Then
@@ -414,8 +414,7 @@ Public Class cmpHeaderSpanDataGridView4List
     '
     Private Sub invalidateUnitColumns()
         'DataGridView全体を再描画する
-        Dim rect As Rectangle = Me.DisplayRectangle
-        Me.Invalidate(rect)
+        Me.Invalidate(Me.DisplayRectangle)
     End Sub
 #End Region
 

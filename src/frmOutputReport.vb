@@ -95,8 +95,7 @@ Public Class frmOutputReport
     ''' <param name="sender">Object</param>
     ''' <param name="e">EventArgs</param>
     Private Sub cmdSelectPath_Click(sender As Object, e As EventArgs) Handles cmdSelectPath.Click
-        Dim strInitPath As String = Me.txtOutputPath.Text
-        Dim outputFilePath As String = clsFormControl.showSaveFileDialog(FLX_Parameter.Localize.getValue("3007"), strInitPath, FLX_Parameter.Localize.getValue("3002"))
+        Dim outputFilePath As String = clsFormControl.showSaveFileDialog(FLX_Parameter.Localize.getValue("3007"), Me.txtOutputPath.Text, FLX_Parameter.Localize.getValue("3002"))
         If String.IsNullOrEmpty(outputFilePath) Then
             Exit Sub
         End If
@@ -385,11 +384,11 @@ Public Class frmOutputReport
         ' "xlsx".
         Dim outputExtension As String = clsRegistry.getValue(Me.Name, txtOutputPath.Name & "_Extension", "xlsx")
         Dim targetDiagramId As String = ""
-        Dim targetPatternId As String = ""
+        Dim targetPatternName As String = ""
         If uctPatternDDL.ddlPattern.SelectedIndex > 0 Then
-            targetPatternId = uctPatternDDL.ddlPattern.Text
+            targetPatternName = uctPatternDDL.ddlPattern.Text
         Else
-            targetPatternId = ""
+            targetPatternName = ""
         End If
 
         Dim dt As DataTable = TryCast(TryCast(dgvDiagram.DataSource, BindingSource).DataSource, DataTable)
@@ -412,7 +411,7 @@ Public Class frmOutputReport
             lastPath = clsRegistry.getValue(Me.Name, txtOutputPath.Name & "_Path", "")
         End If
 
-        Dim fileName As String = FLX_Parameter.getOutPutReportPath(outputExcelFilePath, outputExtension, targetDiagramId, targetPatternId)
+        Dim fileName As String = FLX_Parameter.getOutPutReportPath(outputExcelFilePath, outputExtension, targetDiagramId, targetPatternName)
         txtOutputPath.Text = Path.Combine(lastPath, fileName)
     End Sub
 
@@ -464,112 +463,112 @@ Public Class frmOutputReport
         Dim reportInfo As Object = FLX_Parameter.ReportInfo
 
         '帳票タイプ
-        Dim drCombobox As DataRowView = TryCast(Me.uctDiagramTypeDDL.ddlDiagramType.SelectedItem, DataRowView)
-        reportInfo.DiagramType = drCombobox("Id")
+        Dim drvDiagramType As DataRowView = TryCast(Me.uctDiagramTypeDDL.ddlDiagramType.SelectedItem, DataRowView)
+        reportInfo.DiagramType = drvDiagramType("Id")
 
         '対象ダイアグラム
-        Dim tmpArray As New ArrayList
+        Dim targetDiagramIds As New ArrayList
         Dim PatternData As DataRowView = TryCast(Me.uctPatternDDL.ddlPattern.SelectedItem, DataRowView)
-        Dim tmpArray2 As New ArrayList
-        Dim diagrambby_pattern As IGrafx3.Diagram = Nothing
-        Dim tmpDT As DataTable = TryCast(TryCast(dgvDiagram.DataSource, BindingSource).DataSource, DataTable)
-        For Each _dr As DataRow In tmpDT.Rows
-            '取得したデータにチェックが入っていたらtmpArrayへ入れていく
+        Dim patternObjectIds As New ArrayList
+        Dim targetDiagram As IGrafx3.Diagram = Nothing
+        Dim dtDiagram As DataTable = TryCast(TryCast(dgvDiagram.DataSource, BindingSource).DataSource, DataTable)
+        For Each _dr As DataRow In dtDiagram.Rows
+            '取得したデータにチェックが入っていたらtargetDiagramIdsへ入れていく
             If CBool(_dr("CHECK")) Then
-                tmpArray.Add(_dr("0"))
+                targetDiagramIds.Add(_dr("0"))
             End If
         Next
-        FLX_Parameter.setReportParameterArray2Collection("TargetDiagramIDs", tmpArray.ToArray)
+        FLX_Parameter.setReportParameterArray2Collection("TargetDiagramIDs", targetDiagramIds.ToArray)
 
         'パターンレポートの実行
         If (Not PatternData Is Nothing) AndAlso (PatternData("PatternID") <> FLX_Parameter.Localize.getValue("2005")) Then
             reportInfo.PatternName = PatternData("PatternName")
 
-            For Each diagramId As String In tmpArray
-                'tmpArray2クリア 
-                tmpArray2.Clear()
+            For Each diagramId As String In targetDiagramIds
+                'patternObjectIdsクリア 
+                patternObjectIds.Clear()
                 For Each row As DataGridViewRow In Me.dgvDiagram.Rows
                     If row.Cells(dgvcDiagramID.Index).Value.ToString() = diagramId Then
                         '行位置（ダイアグラムリストテーブル）
-                        diagrambby_pattern = clsList.DiagramList.getDiagramFromList(dgvDiagram, row.Index)
+                        targetDiagram = clsList.DiagramList.getDiagramFromList(dgvDiagram, row.Index)
                         Exit For
                     End If
                 Next
                 'ダイアグラムオブジェクト取得できなかった時、次のdiagramIDへ抜ける
-                If diagrambby_pattern Is Nothing Then
+                If targetDiagram Is Nothing Then
                     Continue For
                 End If
 
 
-                Dim sipatternName As String = ""
+                Dim patternDataPropName As String = ""
                 Dim patternPropList As IGrafx.PropertyList = Nothing
-                Dim propListResultsShape As IGrafx.PropertyList = FLX_Parameter.getPropListPatternNames(diagrambby_pattern)
+                Dim propListPatternNames As IGrafx.PropertyList = FLX_Parameter.getPropListPatternNames(targetDiagram)
                 ' PropertyList items are indexed from 1. A diagram without the list has no patterns.
-                For i = 1 To If(propListResultsShape Is Nothing, 0, propListResultsShape.Count)
-                    If propListResultsShape.Item(i).Value = PatternData("PatternName") Then
+                For i = 1 To If(propListPatternNames Is Nothing, 0, propListPatternNames.Count)
+                    If propListPatternNames.Item(i).Value = PatternData("PatternName") Then
                         '対象のシェープテーブル取得
-                        Dim dtMaluti As DataTable = clsDataTable2ADORecordset.reverse(FLX_Parameter.getShapeListRec4PatternLine(diagrambby_pattern))
+                        Dim dtPatternShapes As DataTable = clsDataTable2ADORecordset.reverse(FLX_Parameter.getShapeListRec4PatternLine(targetDiagram))
                         '対象のプロパティ(PATTERNDATA1M~)が与えられた引数のPatternにあるか探す
-                        sipatternName = FLX_Parameter.getPatternDataPropName(propListResultsShape.Item(i).Name) 'PATTERNDATA1S
+                        patternDataPropName = FLX_Parameter.getPatternDataPropName(propListPatternNames.Item(i).Name) 'PATTERNDATA1S
                         '対象のシェープID取得
-                        patternPropList = FLX_Parameter.getPropList(sipatternName, diagrambby_pattern) '100041
+                        patternPropList = FLX_Parameter.getPropList(patternDataPropName, targetDiagram) '100041
 
                         For m = 1 To patternPropList.Count
-                            Dim pattern_Diagram_DIAGRAMOBJECT_IDs As String
-                            pattern_Diagram_DIAGRAMOBJECT_IDs = patternPropList.Item(m).Value.ToString
+                            Dim diagramObjectId As String
+                            diagramObjectId = patternPropList.Item(m).Value.ToString
 
                             ' This keeps only object IDs that appear in the diagram's shape table
                             ' and whose SHAPENUMBER differs from the localized HCP1106 value. The
                             ' ID is inserted unquoted, so it must read as a number in the filter
                             ' expression.
-                            If dtMaluti.Select(String.Format("[{0}] = {1} AND [{2}] <> '{3}'", _
+                            If dtPatternShapes.Select(String.Format("[{0}] = {1} AND [{2}] <> '{3}'", _
                                                "DIAGRAMOBJECT_ID", _
-                                               pattern_Diagram_DIAGRAMOBJECT_IDs, _
+                                               diagramObjectId, _
                             "SHAPENUMBER", FLX_Parameter.Localize.getValue("HCP1106"))).Length > 0 Then
-                                tmpArray2.Add(pattern_Diagram_DIAGRAMOBJECT_IDs)
+                                patternObjectIds.Add(diagramObjectId)
                             End If
                         Next
                         Exit For
                     End If
                 Next
-                FLX_Parameter.setReportParameterArray2Collection("PatternDiagramObjectIDs", tmpArray2.ToArray)
+                FLX_Parameter.setReportParameterArray2Collection("PatternDiagramObjectIDs", patternObjectIds.ToArray)
                 'Excelシート名IDリスト作成
                 FLX_Parameter.setReportParameterPatternDictionary("PatternDiagramIDs", diagramId)
             Next
         End If
         '条件
         If Me.uctShapeDDL.ddlShape.Enabled Then
-            Dim drCombobox1 As DataRowView = TryCast(Me.uctShapeDDL.ddlShape.SelectedItem, DataRowView)
-            Dim drCombobox2 As DataRowView = TryCast(Me.uctItemAndItemListDDL.ddlItem.SelectedItem, DataRowView)
+            Dim drvShape As DataRowView = TryCast(Me.uctShapeDDL.ddlShape.SelectedItem, DataRowView)
+            Dim drvItem As DataRowView = TryCast(Me.uctItemAndItemListDDL.ddlItem.SelectedItem, DataRowView)
             If Not Me.uctShapeDDL.ddlShape.SelectedItem Is Nothing Then
-                reportInfo.ConditionShape = drCombobox1("Id")
+                reportInfo.ConditionShape = drvShape("Id")
             End If
             If Not Me.uctItemAndItemListDDL.ddlItem.SelectedItem Is Nothing Then
-                reportInfo.ConditionItem = drCombobox2("CustomDataName")
+                reportInfo.ConditionItem = drvItem("CustomDataName")
             End If
             ' ConditionValue stays empty when no condition item is set.
             reportInfo.ConditionValue = IIf(reportInfo.ConditionItem = "", "", Me.uctItemAndItemListDDL.ddlItemList.Text)
         End If
 
         '出力
-        Dim drCombobox3 As DataRowView = TryCast(Me.ddlExcelFile.SelectedItem, DataRowView)
+        Dim drvExcelFile As DataRowView = TryCast(Me.ddlExcelFile.SelectedItem, DataRowView)
         ' The output file name is empty when NoAutoOutput is chosen.
         reportInfo.OutputFileName = IIf((Me.optSelectPath.Checked), (Me.txtOutputPath.Text), "")
-        reportInfo.ReportFileName = drCombobox3("Name")
+        reportInfo.ReportFileName = drvExcelFile("Name")
 
 
         'タグリストテーブル
-        Dim tmpArray3 As New ArrayList
-        Dim tmpDT2 As DataTable = TryCast(TryCast(dgvExcelSheet.DataSource, BindingSource).DataSource, DataTable)
-        For Each _dr As DataRow In tmpDT2.Rows
+        Dim targetSheetNames As New ArrayList
+        Dim dtExcelSheet As DataTable = TryCast(TryCast(dgvExcelSheet.DataSource, BindingSource).DataSource, DataTable)
+        For Each _dr As DataRow In dtExcelSheet.Rows
             If CBool(_dr("Check")) Then
-                tmpArray3.Add(_dr("SheetName"))
+                targetSheetNames.Add(_dr("SheetName"))
             End If
         Next
-        FLX_Parameter.setReportParameterArray2Collection("TargetSheetNames", tmpArray3.ToArray)
-        reportInfo.HierarchyFlag = CBool(drCombobox3("HierarchyFlag"))
-        reportInfo.DeleteShapePreImport = CBool(drCombobox3("DeleteShapeAllFlag"))
-        reportInfo.TargetRiskNotUpdate = CBool(drCombobox3("TargetRiskNotUpdateFlag"))
+        FLX_Parameter.setReportParameterArray2Collection("TargetSheetNames", targetSheetNames.ToArray)
+        reportInfo.HierarchyFlag = CBool(drvExcelFile("HierarchyFlag"))
+        reportInfo.DeleteShapePreImport = CBool(drvExcelFile("DeleteShapeAllFlag"))
+        reportInfo.TargetRiskNotUpdate = CBool(drvExcelFile("TargetRiskNotUpdateFlag"))
 
         Dim initCreateFlag As Boolean
         ' Only "True" or "False" (any case) parse here. Anything else, such as "1", gives False.

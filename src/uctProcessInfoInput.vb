@@ -16,37 +16,37 @@ Public Class uctProcessInfoInput
     Private Function getProcessInfoDataTable() As DataTable
 
         Dim objDT As DataTable = clsDataTable2ADORecordset.reverse(ParentInputForm.FLX_Parameter.getProcessInfoItems())
-        Dim objVariableDataTable As DataTable
+        Dim objItemDT As DataTable
         Dim strColumnName As String
         ' Suffixes 16 and 17 pair with the ID and name text boxes throughout this class, and the
         ' grid columns are rebound here away from their designer property names.
-        objDT.Columns.Add("CustomDataValue" & 16, Type.GetType("System.String"))
-        objDT.Columns.Add("CustomDataValue" & 17, Type.GetType("System.String"))
-        dgvcProcessItemIDLst.DataPropertyName = "CustomDataValue" & 16
-        dgvcProcessItemNameLst.DataPropertyName = "CustomDataValue" & 17
+        objDT.Columns.Add("CustomDataValue" & clsTableItem.ItemType.TYPE_PROCESS_INFO_ID, Type.GetType("System.String"))
+        objDT.Columns.Add("CustomDataValue" & clsTableItem.ItemType.TYPE_PROCESS_INFO_NAME, Type.GetType("System.String"))
+        dgvcProcessItemIDLst.DataPropertyName = "CustomDataValue" & clsTableItem.ItemType.TYPE_PROCESS_INFO_ID
+        dgvcProcessItemNameLst.DataPropertyName = "CustomDataValue" & clsTableItem.ItemType.TYPE_PROCESS_INFO_NAME
 
         For Each objDR As DataRow In objDT.Rows
-            objVariableDataTable = clsDataTable2ADORecordset.reverse(ParentInputForm.FLX_Parameter.getItemsByParentId(objDR("ShapeId"), objDR("Id")))
-            For Each objVariableDR As DataRow In objVariableDataTable.Rows
-                For Each objDC As DataColumn In objVariableDataTable.Columns
+            objItemDT = clsDataTable2ADORecordset.reverse(ParentInputForm.FLX_Parameter.getItemsByParentId(objDR("ShapeId"), objDR("Id")))
+            For Each objItemDR As DataRow In objItemDT.Rows
+                For Each objDC As DataColumn In objItemDT.Columns
                     ' Each child row's columns are copied under the child's Type as a suffix
                     ' ("Length" with Type 16 gives "Length16"), so one parent row holds the
                     ' settings of all its child items.
-                    strColumnName = objDC.ColumnName & objVariableDR("Type")
+                    strColumnName = objDC.ColumnName & objItemDR("Type")
                     ' A column is added the first time any child of that type appears, so rows
                     ' without such a child hold DBNull in it.
                     If objDT.Columns.Contains(strColumnName) = False Then
                         objDT.Columns.Add(strColumnName, objDC.DataType)
                     End If
-                    objDR(strColumnName) = objVariableDR(objDC)
+                    objDR(strColumnName) = objItemDR(objDC)
                 Next
-                Select Case objVariableDR("Type")
+                Select Case objItemDR("Type")
                     Case clsTableItem.ItemType.TYPE_PROCESS_INFO_ID
                         ' The shown value is read by custom data name and replaces anything the
                         ' column copy above wrote into the same column.
-                        objDR(dgvcProcessItemIDLst.DataPropertyName) = ParentInputForm.FLX_Parameter.getCustomDataValue(objVariableDR("CustomDataName"))
+                        objDR(dgvcProcessItemIDLst.DataPropertyName) = ParentInputForm.FLX_Parameter.getCustomDataValue(objItemDR("CustomDataName"))
                     Case clsTableItem.ItemType.TYPE_PROCESS_INFO_NAME
-                        objDR(dgvcProcessItemNameLst.DataPropertyName) = ParentInputForm.FLX_Parameter.getCustomDataValue(objVariableDR("CustomDataName"))
+                        objDR(dgvcProcessItemNameLst.DataPropertyName) = ParentInputForm.FLX_Parameter.getCustomDataValue(objItemDR("CustomDataName"))
                 End Select
             Next
         Next
@@ -96,17 +96,17 @@ Public Class uctProcessInfoInput
 
             ' Length, lock and input mode are set only when this row has a child of this type, so
             ' otherwise the text box keeps its previous settings.
-            If (objDR.Table.Columns.Contains("CustomDataName" & 16) = True) AndAlso Not IsDBNull(objDR("CustomDataName" & 16)) Then
+            If (objDR.Table.Columns.Contains("CustomDataName" & clsTableItem.ItemType.TYPE_PROCESS_INFO_ID) = True) AndAlso Not IsDBNull(objDR("CustomDataName" & clsTableItem.ItemType.TYPE_PROCESS_INFO_ID)) Then
                 txtProcessItemID.Text = objDR(dgvcProcessItemIDLst.DataPropertyName)
-                txtProcessItemID.MaxLength = objDR("Length" & 16)
-                clsFormControl.setControlAttribute(txtProcessItemID, objDR("Attribute" & 16), ParentInputForm.FLX_Parameter.getIsLocked(), False)
-                clsFormControl.setIMEModeFromCheckType(txtProcessItemID, objDR("InputCondition" & 16))
+                txtProcessItemID.MaxLength = objDR("Length" & clsTableItem.ItemType.TYPE_PROCESS_INFO_ID)
+                clsFormControl.setControlAttribute(txtProcessItemID, objDR("Attribute" & clsTableItem.ItemType.TYPE_PROCESS_INFO_ID), ParentInputForm.FLX_Parameter.getIsLocked(), False)
+                clsFormControl.setIMEModeFromCheckType(txtProcessItemID, objDR("InputCondition" & clsTableItem.ItemType.TYPE_PROCESS_INFO_ID))
             End If
-            If (objDR.Table.Columns.Contains("CustomDataName" & 17) = True) AndAlso Not IsDBNull(objDR("CustomDataName" & 17)) Then
+            If (objDR.Table.Columns.Contains("CustomDataName" & clsTableItem.ItemType.TYPE_PROCESS_INFO_NAME) = True) AndAlso Not IsDBNull(objDR("CustomDataName" & clsTableItem.ItemType.TYPE_PROCESS_INFO_NAME)) Then
                 txtProcessItemName.Text = objDR(dgvcProcessItemNameLst.DataPropertyName)
-                txtProcessItemName.MaxLength = objDR("Length" & 17)
-                clsFormControl.setControlAttribute(txtProcessItemName, objDR("Attribute" & 17), ParentInputForm.FLX_Parameter.getIsLocked(), False)
-                clsFormControl.setIMEModeFromCheckType(txtProcessItemName, objDR("InputCondition" & 17))
+                txtProcessItemName.MaxLength = objDR("Length" & clsTableItem.ItemType.TYPE_PROCESS_INFO_NAME)
+                clsFormControl.setControlAttribute(txtProcessItemName, objDR("Attribute" & clsTableItem.ItemType.TYPE_PROCESS_INFO_NAME), ParentInputForm.FLX_Parameter.getIsLocked(), False)
+                clsFormControl.setIMEModeFromCheckType(txtProcessItemName, objDR("InputCondition" & clsTableItem.ItemType.TYPE_PROCESS_INFO_NAME))
             End If
 
             SkipTextChangeFlag = False

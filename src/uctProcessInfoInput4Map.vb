@@ -40,13 +40,13 @@ Public Class uctProcessInfoInput4Map
         Dim strColName As String
         dtProcessInfo = clsDataTable2ADORecordset.reverse(Me.ParentInputForm.FLX_Parameter.getProcessInfoItems())
         ''ID、名称項目を拡張
-        dtProcessInfo.Columns.Add("CustomDataValue" & 16,
+        dtProcessInfo.Columns.Add("CustomDataValue" & clsTableItem.ItemType.TYPE_PROCESS_INFO_ID,
                                    Type.GetType("System.String"))
-        dtProcessInfo.Columns.Add("CustomDataValue" & 17,
+        dtProcessInfo.Columns.Add("CustomDataValue" & clsTableItem.ItemType.TYPE_PROCESS_INFO_NAME,
                                    Type.GetType("System.String"))
         ''ID、名称項目をデータグリッドの列に設定します
-        dgvcProcessItemIDLst.DataPropertyName = "CustomDataValue" & 16
-        dgvcProcessItemNameLst.DataPropertyName = "CustomDataValue" & 17
+        dgvcProcessItemIDLst.DataPropertyName = "CustomDataValue" & clsTableItem.ItemType.TYPE_PROCESS_INFO_ID
+        dgvcProcessItemNameLst.DataPropertyName = "CustomDataValue" & clsTableItem.ItemType.TYPE_PROCESS_INFO_NAME
 
         Call clsList.ProcessInfo.initSpecialColumn(dtProcessInfo)
 
@@ -134,23 +134,23 @@ Public Class uctProcessInfoInput4Map
             ' loaded values back into the row. A row without a child of a type holds DBNull there.
             txtProcessItemID.Text = drProcessInfo.Item(strColNameID).ToString
             txtProcessItemName.Text = drProcessInfo.Item(strColNameName).ToString
-            If drProcessInfo.Table.Columns.Contains("CustomDataName" & 16) AndAlso Not IsDBNull(drProcessInfo.Item("CustomDataName" & 16)) Then
+            If drProcessInfo.Table.Columns.Contains("CustomDataName" & clsTableItem.ItemType.TYPE_PROCESS_INFO_ID) AndAlso Not IsDBNull(drProcessInfo.Item("CustomDataName" & clsTableItem.ItemType.TYPE_PROCESS_INFO_ID)) Then
                 txtProcessItemID.Text = drProcessInfo.Item(strColNameID)
-                txtProcessItemID.MaxLength = drProcessInfo.Item("Length" & 16)
+                txtProcessItemID.MaxLength = drProcessInfo.Item("Length" & clsTableItem.ItemType.TYPE_PROCESS_INFO_ID)
                 clsFormControl.setControlAttribute(txtProcessItemID,
-                                                   drProcessInfo.Item("Attribute" & 16),
+                                                   drProcessInfo.Item("Attribute" & clsTableItem.ItemType.TYPE_PROCESS_INFO_ID),
                                                    blIsLocked, False)
                 clsFormControl.setIMEModeFromCheckType(txtProcessItemID,
-                                                       drProcessInfo.Item("InputCondition" & 16))
+                                                       drProcessInfo.Item("InputCondition" & clsTableItem.ItemType.TYPE_PROCESS_INFO_ID))
             End If
-            If drProcessInfo.Table.Columns.Contains("CustomDataName" & 17) AndAlso Not IsDBNull(drProcessInfo.Item("CustomDataName" & 17)) Then
+            If drProcessInfo.Table.Columns.Contains("CustomDataName" & clsTableItem.ItemType.TYPE_PROCESS_INFO_NAME) AndAlso Not IsDBNull(drProcessInfo.Item("CustomDataName" & clsTableItem.ItemType.TYPE_PROCESS_INFO_NAME)) Then
                 txtProcessItemName.Text = drProcessInfo.Item(strColNameName)
-                txtProcessItemName.MaxLength = drProcessInfo.Item("Length" & 17)
+                txtProcessItemName.MaxLength = drProcessInfo.Item("Length" & clsTableItem.ItemType.TYPE_PROCESS_INFO_NAME)
                 clsFormControl.setControlAttribute(txtProcessItemName,
-                                                   drProcessInfo.Item("Attribute" & 17),
+                                                   drProcessInfo.Item("Attribute" & clsTableItem.ItemType.TYPE_PROCESS_INFO_NAME),
                                                    blIsLocked, False)
                 clsFormControl.setIMEModeFromCheckType(txtProcessItemName,
-                                                       drProcessInfo.Item("InputCondition" & 17))
+                                                       drProcessInfo.Item("InputCondition" & clsTableItem.ItemType.TYPE_PROCESS_INFO_NAME))
             End If
             ''テキスト変更によるデータグリッドの更新を有効にする
             Me.SkipTextChangeFlag = False
@@ -246,33 +246,33 @@ Public Class uctProcessInfoInput4Map
         ' Example: levels 1, 2, 3 with row 3 empty and row 2 only inherited gives 3. An empty
         ' table or no match gives 0.
         Dim intUseMaxProcessLevel As Integer = 0
-        Dim strValID As String
-        Dim strValName As String
-        Dim bsProcessLevel As BindingSource = TryCast(dgvProcessInfo.DataSource, BindingSource)
-        If bsProcessLevel IsNot Nothing Then
-            Dim dtProcessLevel As DataTable = TryCast(bsProcessLevel.DataSource, DataTable)
-            If dtProcessLevel IsNot Nothing Then
+        Dim strIDCustomDataName As String
+        Dim strNameCustomDataName As String
+        Dim bsProcessInfo As BindingSource = TryCast(dgvProcessInfo.DataSource, BindingSource)
+        If bsProcessInfo IsNot Nothing Then
+            Dim dtProcessInfo As DataTable = TryCast(bsProcessInfo.DataSource, DataTable)
+            If dtProcessInfo IsNot Nothing Then
 
                 ''後ろから「値が設定されているレベル」を取得
-                For intIdx As Integer = dtProcessLevel.Rows.Count - 1 To 0 Step -1
+                For intIdx As Integer = dtProcessInfo.Rows.Count - 1 To 0 Step -1
                     ' Requires the "CustomDataName16" and "CustomDataName17" columns, which exist
                     ' only if some child item had those Types.
-                    strValID = dtProcessLevel.Rows(intIdx).Item("CustomDataName" & 16).ToString
-                    strValName = dtProcessLevel.Rows(intIdx).Item("CustomDataName" & 17).ToString
+                    strIDCustomDataName = dtProcessInfo.Rows(intIdx).Item("CustomDataName" & clsTableItem.ItemType.TYPE_PROCESS_INFO_ID).ToString
+                    strNameCustomDataName = dtProcessInfo.Rows(intIdx).Item("CustomDataName" & clsTableItem.ItemType.TYPE_PROCESS_INFO_NAME).ToString
                     ''名称IDまたは名称が設定されているかどうか
-                    If Me.ParentInputForm.FLX_Parameter.isEmptyCustomData(strValID) = False OrElse
-                        Me.ParentInputForm.FLX_Parameter.isEmptyCustomData(strValName) = False Then
-                        intUseMaxProcessLevel = dtProcessLevel.Rows(intIdx).Item("ItemLevel")
+                    If Me.ParentInputForm.FLX_Parameter.isEmptyCustomData(strIDCustomDataName) = False OrElse
+                        Me.ParentInputForm.FLX_Parameter.isEmptyCustomData(strNameCustomDataName) = False Then
+                        intUseMaxProcessLevel = dtProcessInfo.Rows(intIdx).Item("ItemLevel")
                         Exit For
                     End If
                     ''親から継承されているかどうか
-                    If String.IsNullOrEmpty(Me.ParentInputForm.FLX_Parameter.inheritHighShapeValue(strValID).ToString) AndAlso
-                        String.IsNullOrEmpty(Me.ParentInputForm.FLX_Parameter.inheritHighShapeValue(strValName).ToString) Then
+                    If String.IsNullOrEmpty(Me.ParentInputForm.FLX_Parameter.inheritHighShapeValue(strIDCustomDataName).ToString) AndAlso
+                        String.IsNullOrEmpty(Me.ParentInputForm.FLX_Parameter.inheritHighShapeValue(strNameCustomDataName).ToString) Then
                         Continue For
                     End If
                     ''最下位？
-                    If intIdx < dtProcessLevel.Rows.Count - 1 Then
-                        intUseMaxProcessLevel = dtProcessLevel.Rows(intIdx).Item("ItemLevel") + 1
+                    If intIdx < dtProcessInfo.Rows.Count - 1 Then
+                        intUseMaxProcessLevel = dtProcessInfo.Rows(intIdx).Item("ItemLevel") + 1
                     End If
                     Exit For
                 Next
