@@ -84,11 +84,11 @@ Public Class clsCustomData
     ''' The index arrives as text, but "+ 1" adds numerically before "&amp;" joins. A zero-based
     ''' index therefore gives a one-based suffix: "0" gives "bp_trFlow1". Non-numeric text throws.
     ''' </summary>
-    Public Shared Function getTargetRiskDiagramIDCustomDataName(p_intIndex As String) As String
-        Return Item.F_CUSTOMDATANAME_TARGETRISK_DIAGRAM_ID & (p_intIndex + 1)
+    Public Shared Function getTargetRiskDiagramIDCustomDataName(p_strIndex As String) As String
+        Return Item.F_CUSTOMDATANAME_TARGETRISK_DIAGRAM_ID & (p_strIndex + 1)
     End Function
-    Public Shared Function getTargetRiskObjectIDCustomDataName(p_intIndex As String) As String
-        Return Item.F_CUSTOMDATANAME_TARGETRISK_OBJECTID & (p_intIndex + 1)
+    Public Shared Function getTargetRiskObjectIDCustomDataName(p_strIndex As String) As String
+        Return Item.F_CUSTOMDATANAME_TARGETRISK_OBJECTID & (p_strIndex + 1)
     End Function
 
     ''' <summary>

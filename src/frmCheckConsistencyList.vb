@@ -115,11 +115,11 @@ Public Class frmCheckConsistencyList
             End With
         End If
 
-        Dim intRTargetShapeID As Integer
+        Dim intCurrentFormShapeID As Integer
         ' The current form's target shape ID is read before TargetIgrafxObj is reassigned below,
         ' so the comparison can tell whether the selected row still points at that form's shape.
         If p_objCurrentForm IsNot Nothing Then
-            intRTargetShapeID = p_objCurrentForm.FLX_Parameter.getTargetShapeID
+            intCurrentFormShapeID = p_objCurrentForm.FLX_Parameter.getTargetShapeID
         End If
 
         Dim objShape = clsList.getShapeFromList(Me.dgvCheckErrorList, -1)
@@ -129,7 +129,7 @@ Public Class frmCheckConsistencyList
             CallByName(FLX_Parameter, "TargetIgrafxObj", CallType.Let, objShape)
             ' Same shape as the form already on the stack, so that form is reused instead of
             ' opening a new one.
-            If p_objCurrentForm IsNot Nothing AndAlso intRTargetShapeID = FLX_Parameter.getTargetShapeID Then
+            If p_objCurrentForm IsNot Nothing AndAlso intCurrentFormShapeID = FLX_Parameter.getTargetShapeID Then
                 objForm = p_objCurrentForm
             End If
             If objForm Is Nothing Then

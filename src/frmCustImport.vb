@@ -82,18 +82,18 @@ Public Class frmCustImport
                 If IsDate(txtMakeDate.Text) AndAlso CDate(info.CreateDate) <= CDate(txtMakeDate.Text) Then
                     isExceute = False
 
-                    Using customerImportfrm As New frmDistFileInfo()
-                        customerImportfrm.ParentCustImport = Me
-                        customerImportfrm.FLX_Parameter = FLX_Parameter
+                    Using frmDistInfo As New frmDistFileInfo()
+                        frmDistInfo.ParentCustImport = Me
+                        frmDistInfo.FLX_Parameter = FLX_Parameter
 
-                        With customerImportfrm
+                        With frmDistInfo
                             ' A multiline TextBox breaks lines only on CR LF, so bare LF in the
                             ' comment is widened.
-                            .txtComment.Text = Replace(info.Comment, Chr(10), Chr(13) & Chr(10))
+                            .txtComment.Text = Replace(info.Comment, vbLf, vbCrLf)
                             .txtFileMaker.Text = info.Creator
                             .txtMakeDate.Text = info.CreateDate
                         End With
-                        customerImportfrm.ShowDialog()
+                        frmDistInfo.ShowDialog()
                     End Using
                 End If
 
@@ -158,7 +158,7 @@ Public Class frmCustImport
             Else
                 info = FLX_Parameter.getCurrentDistributionInfo
                 txtFileMaker.Text = info.Creator
-                txtComment.Text = Replace(info.Comment, Chr(10), Chr(13) & Chr(10))
+                txtComment.Text = Replace(info.Comment, vbLf, vbCrLf)
                 txtLocation.Text = FLX_Parameter.getLocationName(info.Configdata)
                 txtMakeDate.Text = info.CreateDate
                 txtImportDate.Text = info.ImportDate

@@ -36,19 +36,19 @@ Public Class frmDetailDisp
         Dim sCheckedStartNos() As String = Split(FLX_Parameter.getCustomDataValue("bp_DetailStartNo"), FLX_Parameter.F_DELIM_STRINGS)
         Dim sCheckedFinalNos() As String = Split(FLX_Parameter.getCustomDataValue("bp_DetailFinalNo"), FLX_Parameter.F_DELIM_STRINGS)
 
-        Dim sMin As String
-        Dim sMax As String
+        Dim sMinKey As String
+        Dim sMaxKey As String
         Dim dicShapeNoMinMax = FLX_Parameter.getDicShapeNoMinMax
         For Each r As DataRow In dt.Rows
-            sMin = "MIN" & r.Item("SHAPEID")
-            sMax = "MAX" & r.Item("SHAPEID")
+            sMinKey = "MIN" & r.Item("SHAPEID")
+            sMaxKey = "MAX" & r.Item("SHAPEID")
             ' Keys are "MIN" or "MAX" followed by the shape ID; rows without a key keep their
             ' loaded value.
-            If dicShapeNoMinMax.Exists(sMin) Then
-                r("STARTNO") = FLX_Parameter.getZeroPaddingShapeNo(dicShapeNoMinMax(sMin).ToString, r("SHAPEID").ToString)
+            If dicShapeNoMinMax.Exists(sMinKey) Then
+                r("STARTNO") = FLX_Parameter.getZeroPaddingShapeNo(dicShapeNoMinMax(sMinKey).ToString, r("SHAPEID").ToString)
             End If
-            If dicShapeNoMinMax.Exists(sMax) Then
-                r("FINALNO") = FLX_Parameter.getZeroPaddingShapeNo(dicShapeNoMinMax(sMax).ToString, r("SHAPEID").ToString)
+            If dicShapeNoMinMax.Exists(sMaxKey) Then
+                r("FINALNO") = FLX_Parameter.getZeroPaddingShapeNo(dicShapeNoMinMax(sMaxKey).ToString, r("SHAPEID").ToString)
             End If
             ' The three saved lists are matched by position, so the Nth start and final numbers
             ' belong to the Nth checked shape ID. A saved entry overrides the dictionary range
@@ -90,13 +90,13 @@ Public Class frmDetailDisp
         Dim dgv As cmpDataGridView4List = CType(sender, cmpDataGridView4List)
         Dim colName As String = dgv.Columns(e.ColumnIndex).Name
         Dim dr As DataRow
-        Dim tempNo As String
+        Dim strPaddedNo As String
         If colName = Me.dgvcStartNoLst.Name OrElse colName = Me.dgvcFinalNoLst.Name Then
             dr = (CType(dgv.Rows(e.RowIndex).DataBoundItem, DataRowView)).Row
             ' Writing the cell raises CellValueChanged again, so the value is only replaced when
             ' padding changes it; the second pass finds them equal and stops.
-            tempNo = FLX_Parameter.getZeroPaddingShapeNo(dgv.CurrentCell.Value.ToString, dr.Item("SHAPEID").ToString)
-            If dgv.CurrentCell.Value.ToString <> tempNo Then dgv.CurrentCell.Value = tempNo
+            strPaddedNo = FLX_Parameter.getZeroPaddingShapeNo(dgv.CurrentCell.Value.ToString, dr.Item("SHAPEID").ToString)
+            If dgv.CurrentCell.Value.ToString <> strPaddedNo Then dgv.CurrentCell.Value = strPaddedNo
         End If
     End Sub
 

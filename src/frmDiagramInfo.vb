@@ -24,7 +24,6 @@ Public Class frmDiagramInfo
             Dim bs As New BindingSource
             '番号設定下グリッド
             Dim dt As DataTable = clsDataTable2ADORecordset.reverse(FLX_Parameter.getShapes4List) '持ち出し時は一番上のレコードが末にあるため、ひっくり返す
-            Dim dcName As String
             dt.Columns.Add("CustomDataName")
             dt.Columns.Add("CustomDataValue")
             dt.Columns.Add("CustomDataValueDisp")
@@ -32,8 +31,7 @@ Public Class frmDiagramInfo
             For Each dr As DataRow In dt.Rows
                 ' Each row gets a setting name built from its shape Id, so Id 3 becomes
                 ' "bp_StartNumber3".
-                dcName = "bp_StartNumber" & dr.Item("Id")
-                dr.Item("CustomDataName") = dcName
+                dr.Item("CustomDataName") = "bp_StartNumber" & dr.Item("Id")
                 dr.Item("CustomDataValue") = FLX_Parameter.getZeroPaddingShapeNo(FLX_Parameter.getDiagramSettingStartNo(dr.Item("Id")), dr.Item("Id"))
             Next
             bs.DataSource = dt
@@ -45,7 +43,7 @@ Public Class frmDiagramInfo
         ' If the ID check fails, neither the base OK handling nor the risk rename runs.
         If checkInput() Then
             MyBase.cmdOk_Click(sender, e)
-            If mdlCtrliGrafx.FLX_PROJECT_NAME = "BPR" Then
+            If mdlCtrliGrafx.FLX_PROJECT_NAME = FLX_PROJECT_NAME_BPR Then
                 ' Runs after the base OK handling, and only when the ID differs from the one
                 ' captured in init.
                 If txtDiagramID.Text <> txtPrevDiagramID.Text Then FLX_Parameter.changeTargetRiskDiagramID(txtPrevDiagramID.Text, txtDiagramID.Text)

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The shape types whose shapes are hidden in the diagram: the candidates are the shape types
 ''' listed in System setting TargetSettingCode, the registered ones are kept in the target's custom
-''' data CustomDataName. Modelled on frmDetailDisp.
+''' data CustomDataName.
 ''' </summary>
 Public Class frmHideShapeList
 

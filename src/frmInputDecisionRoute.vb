@@ -49,19 +49,19 @@ Public Class frmInputDecisionRoute
 
     Private Sub init(Optional p_strYesNo As String = "")
 
-        Dim ds_Result As DataTable
-        Dim dtTmp As DataTable
+        Dim dtRoute As DataTable
+        Dim dtQuestionOrder As DataTable
 
-        ds_Result = clsDataTable2ADORecordset.reverse(FLX_Parameter.getDecTreeRouteRec(Me.TargetItem("Id"), Me.QuestionOrderID))
+        dtRoute = clsDataTable2ADORecordset.reverse(FLX_Parameter.getDecTreeRouteRec(Me.TargetItem("Id"), Me.QuestionOrderID))
 
-        clsList.DecisionTreeAnswerList.setListData(Me.dgvDecisionAnswer, ds_Result, Me.QuestionOrderID, FLX_Parameter.VariousSettingReport.getValue("0002"),
+        clsList.DecisionTreeAnswerList.setListData(Me.dgvDecisionAnswer, dtRoute, Me.QuestionOrderID, FLX_Parameter.VariousSettingReport.getValue("0002"),
                                                    FLX_Parameter.VariousSettingReport.getValue2("0002"))
 
-        dtTmp = clsDataTable2ADORecordset.reverse(FLX_Parameter.getQuestionOrderRec(Me.TargetItem("Id"), Me.QuestionOrderID))
+        dtQuestionOrder = clsDataTable2ADORecordset.reverse(FLX_Parameter.getQuestionOrderRec(Me.TargetItem("Id"), Me.QuestionOrderID))
 
-        If dtTmp.Rows.Count > 0 Then
+        If dtQuestionOrder.Rows.Count > 0 Then
             '次の質問
-            Me.txtNextQuestion.Text = dtTmp.Rows(0)("Content")
+            Me.txtNextQuestion.Text = dtQuestionOrder.Rows(0)("Content")
         Else
             'デシジョンツリー終端
             '回答内容をテキスト&Multiに設定
@@ -70,7 +70,7 @@ Public Class frmInputDecisionRoute
             Me.TargetItem("CustomDataValue") = Me.QuestionOrderID
 
             ' The last route row holds the question that was just answered.
-            With ds_Result.Rows(ds_Result.Rows.Count - 1)
+            With dtRoute.Rows(dtRoute.Rows.Count - 1)
                 ' An empty p_strYesNo, as on Load or Back, leaves the display value as it was.
                 Select Case p_strYesNo
                     Case "1"
@@ -86,9 +86,9 @@ Public Class frmInputDecisionRoute
                 ' Single quotes are doubled so the name stays a valid DataTable.Select string
                 ' literal.
                 Dim STRSQL As String = "CustomDataName='" & Me.TargetItem("Format").ToString().Replace("'", "''") & "'"
-                Dim Getdr As DataRow() = Me.TargetItem.Table.Select(STRSQL)
+                Dim drMatches As DataRow() = Me.TargetItem.Table.Select(STRSQL)
                 Dim sdr As DataRow
-                For Each sdr In Getdr
+                For Each sdr In drMatches
                     sdr("CustomDataValue") = Me.TargetItem("CustomDataValueDisp")
                     sdr("CustomDataValueDisp") = Me.TargetItem("CustomDataValueDisp")
                 Next

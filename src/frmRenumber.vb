@@ -17,9 +17,8 @@ Public Class frmRenumber
     ''' <param name="e"></param>
     Private Sub cmdOk_Click(sender As Object, e As EventArgs) Handles cmdOk.Click
         'Check input
-        Dim bRet As Boolean = checkInput()
         ' On failure the dialog stays open and nothing is renumbered or stored.
-        If bRet = False Then
+        If Not checkInput() Then
             Exit Sub
         End If
 

@@ -93,7 +93,7 @@ Public Class frmRenumberSelect
             End If
 
             'Step
-            objData(.F_CHECK_CHECKTYPE) = 1 & " " & 2
+            objData(.F_CHECK_CHECKTYPE) = clsTableItem.InputType.TYPE_NECESSARY & clsTableItem.INPUT_CONDITION_DELIMITER & clsTableItem.InputType.TYPE_NUMERIC
             objData(.F_CHECK_ITEMNAME) = lblStep.Text
             objData(.F_CHECK_ITEMVALUE) = txtStep.Text
             objData(.F_CHECK_ITEMLENGTH) = txtStep.MaxLength

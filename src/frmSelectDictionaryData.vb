@@ -66,7 +66,7 @@ Public Class frmSelectDictionaryData
         With dgvDictionaryData
             ' Decision-tree items (Type 100) get two columns: a visible one for the answer text
             ' and the hidden original value column below it.
-            If p_drItem.Item("Type").ToString = 100 Then
+            If p_drItem.Item("Type").ToString = clsTableItem.ItemType.TYPE_EXT_DECISION_TREE Then
                 strCoustomDataName = FLX_Parameter.getDecTreeResultCoustomDataName(p_drItem.Item("CustomDataName").ToString)
                 p_dtDictionaryData.Columns.Add(strCoustomDataName, GetType(String))
                 iCol = .Columns.Add(strCoustomDataName, p_drItem.Item("DispName").ToString)
@@ -87,7 +87,6 @@ Public Class frmSelectDictionaryData
         End With
     End Sub
     Private Overloads Function getDictionaryDataTable(p_dtDictionaryData As DataTable) As DataTable
-        Dim hashDictionaryItem As New Hashtable
         Dim dtDictionaryData As DataTable
         Dim strDictionaryId As String = ""
         Dim drNewDicData As DataRow = Nothing
@@ -119,7 +118,7 @@ Public Class frmSelectDictionaryData
             If dgvCol.Tag IsNot Nothing Then
                 Dim drColTag As DataRow
                 drColTag = TryCast(dgvCol.Tag, DataRow)
-                If drColTag IsNot Nothing AndAlso (drColTag.Item("Type").ToString = 100) Then
+                If drColTag IsNot Nothing AndAlso (drColTag.Item("Type").ToString = clsTableItem.ItemType.TYPE_EXT_DECISION_TREE) Then
                     '表示用の決定木名と、回答を取得
                     Dim strCoustomDataNameDisp As String = FLX_Parameter.getDecTreeResultCoustomDataName(strCoustomDataName)
                     Dim strValueDisp As String = FLX_Parameter.getQuestionAnswer(drColTag.Item("Id"), strValue)
@@ -143,17 +142,17 @@ Public Class frmSelectDictionaryData
     End Sub
     Private Sub setDictionaryGroupidDDL()
         Dim dtTmp As DataTable
-        Dim dtFilter As DataView
+        Dim dvGroup As DataView
         dtTmp = (CType(dgvDictionaryData.DataSource, BindingSource).DataSource)
-        dtFilter = New DataView(dtTmp)
+        dvGroup = New DataView(dtTmp)
         uctDictionaryGroupID.ddlValue.Items.Clear()
         uctDictionaryGroupID.lblName.Text = dgvDictionaryData.Columns("bp_DictionaryGroupID").HeaderText
         uctDictionaryGroupID.ddlValue.Items.Add("(全て)")
         uctDictionaryGroupID.ddlValue.Items.Add("(空白)")
-        dtFilter.Sort = "bp_DictionaryGroupID"
+        dvGroup.Sort = "bp_DictionaryGroupID"
         ' Distinct group values in sorted order. Blank ones are skipped below because "(空白)"
         ' already covers them.
-        dtTmp = dtFilter.ToTable(True, "bp_DictionaryGroupID")
+        dtTmp = dvGroup.ToTable(True, "bp_DictionaryGroupID")
 
 
         For Each dr As DataRow In dtTmp.Rows

@@ -7,13 +7,13 @@ Public Class frmSelectItemListData
     End Sub
     Private Sub cmdOk_Click(sender As Object, e As EventArgs) Handles cmdOk.Click
 
-        Dim tmp As String = ""
+        Dim strSelectedValues As String = ""
         For Each row In Me.dgvItemList.getAllSelectedRowsDataRow
             ' Each value gets its own trailing CRLF; with no selection nothing is appended.
-            tmp &= row("Value").ToString & vbCrLf
+            strSelectedValues &= row("Value").ToString & vbCrLf
         Next
 
-        Me.ParentTextBox.Text &= tmp
+        Me.ParentTextBox.Text &= strSelectedValues
         ' Closes the dialog through the Cancel button, so callers see DialogResult.Cancel even
         ' after values are appended.
         cmdCancel.PerformClick()

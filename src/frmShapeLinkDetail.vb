@@ -45,10 +45,10 @@ Public Class frmShapeLinkDetail
     ''' LinkToダイアログ表示
     ''' </summary>
     Private Sub cmdFileDialog_Click(sender As Object, e As EventArgs) Handles cmdFileDialog.Click
-        Dim listPath As String = clsFormControl.showOpenFileDialog("", txtLinkTo.Text, FLX_Parameter.Localize.getValue("3006"))
+        Dim strFilePath As String = clsFormControl.showOpenFileDialog("", txtLinkTo.Text, FLX_Parameter.Localize.getValue("3006"))
         ' An empty result keeps the current target.
-        If Not String.IsNullOrEmpty(listPath) Then
-            txtLinkTo.Text = listPath
+        If Not String.IsNullOrEmpty(strFilePath) Then
+            txtLinkTo.Text = strFilePath
         End If
     End Sub
 
@@ -132,10 +132,10 @@ Public Class frmShapeLinkDetail
         cmdNext.Enabled = Not ParentListForm.isSelectLastRow()
 
         'ロックされていない場合のみ編集可能
-        Dim isDisplayMode As Boolean = Not ParentListForm.FLX_Parameter.getIsLocked()
-        cmdFileDialog.Enabled = isDisplayMode
-        txtLinkInfo.Enabled = isDisplayMode
-        txtLinkTo.Enabled = isDisplayMode
+        Dim blnEditable As Boolean = Not ParentListForm.FLX_Parameter.getIsLocked()
+        cmdFileDialog.Enabled = blnEditable
+        txtLinkInfo.Enabled = blnEditable
+        txtLinkTo.Enabled = blnEditable
 
     End Sub
 #End Region

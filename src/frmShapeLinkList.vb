@@ -98,32 +98,32 @@ Public Class frmShapeLinkList
     End Sub
 
     Private Sub setShapeLinkListFilter()
-        Dim dt1 As BindingSource = TryCast(Me.dgvShapeLinkList.DataSource, BindingSource)
+        Dim bsShapeLinkList As BindingSource = TryCast(Me.dgvShapeLinkList.DataSource, BindingSource)
         ' " 1 = 1 " lets each condition be appended with " AND " in any order. With no narrowing,
         ' the filter keeps every row.
-        Dim strFilter1 As String = " 1 = 1 "
+        Dim strFilter As String = " 1 = 1 "
         '先ず　Digram　フィルター条件作成
-        If Not dt1 Is Nothing Then
-            Dim dr1SelectedRow As DataRowView = TryCast(Me.uctDiagramDDL.ddlDiagram.SelectedItem, DataRowView)
-            If Not dr1SelectedRow Is Nothing Then
+        If Not bsShapeLinkList Is Nothing Then
+            Dim drvSelectedDiagram As DataRowView = TryCast(Me.uctDiagramDDL.ddlDiagram.SelectedItem, DataRowView)
+            If Not drvSelectedDiagram Is Nothing Then
                 'フィルター条件作成
-                If dr1SelectedRow("3") <> FLX_Parameter.Localize.getValue("2005") Then
+                If drvSelectedDiagram("3") <> FLX_Parameter.Localize.getValue("2005") Then
                     ' Values are appended unquoted, so they must be numeric, e.g. " 1 = 1  AND
                     ' DOCUMENT_INDEX=2 AND DIAGRAM_INDEX=7".
-                    strFilter1 += " AND DOCUMENT_INDEX=" & dr1SelectedRow("4") & " AND " & "DIAGRAM_INDEX" & "=" & dr1SelectedRow("5")
+                    strFilter += " AND DOCUMENT_INDEX=" & drvSelectedDiagram("4") & " AND " & "DIAGRAM_INDEX" & "=" & drvSelectedDiagram("5")
                 End If
             End If
             ''次　Shape　フィルター条件作成
-            Dim dr2SelectedRow As DataRowView = TryCast(Me.uctShapeDDL.ddlShape.SelectedItem, DataRowView)
-            If Not dr2SelectedRow Is Nothing Then
+            Dim drvSelectedShape As DataRowView = TryCast(Me.uctShapeDDL.ddlShape.SelectedItem, DataRowView)
+            If Not drvSelectedShape Is Nothing Then
                 'フィルター条件作成
-                If dr2SelectedRow("ListDispName") <> FLX_Parameter.Localize.getValue("2005") Then
-                    strFilter1 += " AND SHAPE_ID=" & dr2SelectedRow("Id")
+                If drvSelectedShape("ListDispName") <> FLX_Parameter.Localize.getValue("2005") Then
+                    strFilter += " AND SHAPE_ID=" & drvSelectedShape("Id")
                 End If
             End If
             ' The whole filter is rebuilt from both dropdowns on either change, so one change
             ' never drops the other condition.
-            dt1.Filter = strFilter1
+            bsShapeLinkList.Filter = strFilter
         End If
     End Sub
 

@@ -19,7 +19,7 @@ Public Class frmTargetSourceList
 
     End Sub
 
-    Private Sub dgvShapeList_RowEnter(sender As Object, e As DataGridViewCellEventArgs) Handles dgvTargetSourceList.RowEnter
+    Private Sub dgvTargetSourceList_RowEnter(sender As Object, e As DataGridViewCellEventArgs) Handles dgvTargetSourceList.RowEnter
 
         ' Moves focus to the shape behind the row being entered, so the diagram follows the grid.
         FLX_Parameter.setFocusiGrafxObject(clsList.getShapeFromList(dgvTargetSourceList, -1))

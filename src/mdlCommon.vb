@@ -35,15 +35,15 @@ Friend Module mdlCommon
         abortFenteTec(CType(e.ExceptionObject, Exception))
     End Sub
     Public Sub Application_ThreadException(ByVal sender As Object, ByVal e As ThreadExceptionEventArgs)
-        Dim intCount As Integer
+        Dim intIndex As Integer
         Try
             abortFenteTec(e.Exception)
         Finally
             ' Count down because a closed form may leave OpenForms and shift the later indexes.
             ' Closing ends each dialog's modal loop (a disposed modal form never leaves it under
             ' Mono); whoever showed a dialog disposes it once ShowDialog returns.
-            For intCount = System.Windows.Forms.Application.OpenForms.Count - 1 To 0 Step -1
-                System.Windows.Forms.Application.OpenForms.Item(intCount).Close()
+            For intIndex = System.Windows.Forms.Application.OpenForms.Count - 1 To 0 Step -1
+                System.Windows.Forms.Application.OpenForms.Item(intIndex).Close()
             Next
         End Try
     End Sub

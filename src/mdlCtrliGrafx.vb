@@ -69,32 +69,32 @@ Friend Module mdlCtrliGrafx
                     Case "SPS.COM.showRenumberSelect" '再採番対象選択（フォルダ・図形）
                         objForm = New frmRenumberSelect
                     Case "SPS.COM.ExtractFolder"
-                        Dim objZipCtrl1 As New clsZipCtrl
+                        Dim objZipCtrl As New clsZipCtrl
                         Dim pTargetFolderList = objControlParameter.ZipExtractTargetFolders
                         ' A missing target list extracts nothing, but ErrorInfo is still cleared
                         ' below, so the host sees success.
                         If pTargetFolderList Is Nothing Then
                             Exit Select
                         End If
-                        objZipCtrl1.FileName = objControlParameter.ZipFileName
-                        objZipCtrl1.CompressPath = objControlParameter.ZipCompressPath
-                        objZipCtrl1.ExtractPath = objControlParameter.ZipExtractPath
-                        objZipCtrl1.ExtractFolder(pTargetFolderList, True)
+                        objZipCtrl.FileName = objControlParameter.ZipFileName
+                        objZipCtrl.CompressPath = objControlParameter.ZipCompressPath
+                        objZipCtrl.ExtractPath = objControlParameter.ZipExtractPath
+                        objZipCtrl.ExtractFolder(pTargetFolderList, True)
                     Case "SPS.COM.ExtractFile"
-                        Dim objZipCtrl2 As New clsZipCtrl
+                        Dim objZipCtrl As New clsZipCtrl
                         Dim pTargetFileList = objControlParameter.ZipExtractTargetFiles
                         If pTargetFileList Is Nothing Then
                             Exit Select
                         End If
-                        objZipCtrl2.FileName = objControlParameter.ZipFileName
-                        objZipCtrl2.CompressPath = objControlParameter.ZipCompressPath
-                        objZipCtrl2.ExtractPath = objControlParameter.ZipExtractPath
-                        objZipCtrl2.ExtractFile(pTargetFileList, True)
+                        objZipCtrl.FileName = objControlParameter.ZipFileName
+                        objZipCtrl.CompressPath = objControlParameter.ZipCompressPath
+                        objZipCtrl.ExtractPath = objControlParameter.ZipExtractPath
+                        objZipCtrl.ExtractFile(pTargetFileList, True)
                     Case "SPS.COM.getAutoComputeResult"
-                        Dim strStringAutoComputeResult As String = objControlParameter.cnvAutoComputeFormula(Parameter("AutoComputeFormula").ToString)
+                        Dim strAutoComputeFormula As String = objControlParameter.cnvAutoComputeFormula(Parameter("AutoComputeFormula").ToString)
                         ' The result is written back into Parameter so the host can read it after
                         ' the event returns.
-                        Parameter("AutoComputeResult") = clsCustomData.getAutoComputeResult(strStringAutoComputeResult)
+                        Parameter("AutoComputeResult") = clsCustomData.getAutoComputeResult(strAutoComputeFormula)
                     Case "SPS.COM.showHideShapeList" '図形表示・非表示制御
                         objForm = New frmHideShapeList
                     Case "SPS.COM.showDictionaryRefreshSkipShapeList" '図形除外登録

@@ -39,7 +39,7 @@ Public Class uctDiagramTypeDDL
     Public Sub selectTargetDigaramTypeRow(Optional p_objDiagram As IGrafx3.Diagram = Nothing)
         Dim objDiagram As IGrafx3.Diagram = IGrafxApp.ActiveDiagram
         Dim l_strBpDiagramType As String
-        Dim l_VirtualDiagramRows As DataRowView
+        Dim l_drvDiagramType As DataRowView
         Dim l_Form As cmpFormBase
         l_Form = TryCast(Me.ParentForm, cmpFormBase)
         If p_objDiagram IsNot Nothing Then
@@ -51,9 +51,9 @@ Public Class uctDiagramTypeDDL
         ' Ids are compared as strings. The first match wins, and with no match the current
         ' selection stays as it was.
         For Each l_objItem As Object In Me.ddlDiagramType.Items
-            l_VirtualDiagramRows = TryCast(l_objItem, DataRowView)
-            If (l_VirtualDiagramRows IsNot Nothing) Then
-                If (l_VirtualDiagramRows("Id").ToString = l_strBpDiagramType) Then
+            l_drvDiagramType = TryCast(l_objItem, DataRowView)
+            If (l_drvDiagramType IsNot Nothing) Then
+                If (l_drvDiagramType("Id").ToString = l_strBpDiagramType) Then
                     Me.ddlDiagramType.SelectedItem = l_objItem
                     Exit For
                 End If

@@ -15,9 +15,9 @@ Public Class uctShapeNoAndName
             Dim dt As DataTable = clsDataTable2ADORecordset.reverse(ParentInputForm.FLX_Parameter.ShapeInfo.getShapeInfo)
             If dt.Rows.Count > 0 Then
                 Me.lblPrefix.Text = dt.Rows(0).Item("Prefix")
-                Dim lid As String = dt.Rows(0).Item("Id")
+                Dim strShapeTypeID As String = dt.Rows(0).Item("Id")
                 ' Pads the number using the Id of the first shape info row.
-                Me.txtShapeNumber.Text = ParentInputForm.FLX_Parameter.getZeroPaddingShapeNo(Me.txtShapeNumber.Text, lid)
+                Me.txtShapeNumber.Text = ParentInputForm.FLX_Parameter.getZeroPaddingShapeNo(Me.txtShapeNumber.Text, strShapeTypeID)
             End If
 
             ParentInputForm.ActiveControl = Me.txtShapeNumber
@@ -56,8 +56,8 @@ Public Class uctShapeNoAndName
     Private Sub txtShapeNumber_Leave(sender As Object, e As EventArgs) Handles txtShapeNumber.Leave
         Dim dt As DataTable = clsDataTable2ADORecordset.reverse(ParentInputForm.FLX_Parameter.ShapeInfo.getShapeInfo)
         If dt.Rows.Count > 0 Then
-            Dim lid As String = dt.Rows(0).Item("Id")
-            Me.txtShapeNumber.Text = ParentInputForm.FLX_Parameter.getZeroPaddingShapeNo(Me.txtShapeNumber.Text, lid)
+            Dim strShapeTypeID As String = dt.Rows(0).Item("Id")
+            Me.txtShapeNumber.Text = ParentInputForm.FLX_Parameter.getZeroPaddingShapeNo(Me.txtShapeNumber.Text, strShapeTypeID)
         End If
     End Sub
 
